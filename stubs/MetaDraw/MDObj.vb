@@ -92,7 +92,7 @@ Public Class MDObj
     ''' <summary>Recomputes the bounds of a point shape from its points.</summary>
     Public Sub FitBounds()
         If Not IsPointShape OrElse Pts.Count = 0 Then Return
-        Dim p() As Point = If(Type = 22, LinkEnds(), Pts.ToArray())
+        Dim p() As Point = If(Type = 22 OrElse LinkFrom IsNot Nothing, LinkEnds(), Pts.ToArray())
         Dim l As Integer = p(0).X, t As Integer = p(0).Y, r As Integer = l, b As Integer = t
         For Each q In p
             l = Math.Min(l, q.X) : t = Math.Min(t, q.Y) : r = Math.Max(r, q.X) : b = Math.Max(b, q.Y)
@@ -135,7 +135,13 @@ Public Class MDObj
         Dim w As Integer = Math.Max(r.Width, 1), h As Integer = Math.Max(r.Height, 1)
         Select Case Type
             Case 1, 8, 14
-                If Pts.Count > 1 Then g.AddLines(Pts.ToArray()) Else g.AddLine(r.Left, r.Top, r.Right, r.Bottom)
+                If Type = 1 AndAlso LinkFrom IsNot Nothing Then
+                    g.AddLine(Center(LinkFrom.Bounds), Pts(Pts.Count - 1))
+                ElseIf Pts.Count > 1 Then
+                    g.AddLines(Pts.ToArray())
+                Else
+                    g.AddLine(r.Left, r.Top, r.Right, r.Bottom)
+                End If
             Case 22
                 Dim e() As Point = LinkEnds()
                 g.AddLine(e(0), e(1))
