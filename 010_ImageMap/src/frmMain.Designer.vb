@@ -208,10 +208,10 @@ Partial Class frmMain
         Me.lblInfo.BackColor = System.Drawing.SystemColors.Control
         Me.lblInfo.Cursor = System.Windows.Forms.Cursors.Default
         Me.lblInfo.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblInfo.Location = New System.Drawing.Point(10, 430)
+        Me.lblInfo.Location = New System.Drawing.Point(10, 426)
         Me.lblInfo.Name = "lblInfo"
         Me.lblInfo.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblInfo.Size = New System.Drawing.Size(385, 19)
+        Me.lblInfo.Size = New System.Drawing.Size(385, 30)
         Me.lblInfo.TabIndex = 17
         Me.lblInfo.Text = "Select new area and specify Tag information..."
         '

@@ -74,7 +74,7 @@ Partial Public Class MetaDraw
                 Case 1 To 10, 14
                     If dragKind = 8 AndAlso drag IsNot Nothing Then
                         drag.Pts.Add(l) : drag.FitBounds()
-                    Else
+                    ElseIf (EditFlags And Global.BTIS.MetaDraw.EditFlags.mdEditInsert) <> 0 Then
                         AddObject(CType(Mode, ObjectTypes), l.X, l.Y, l.X, l.Y)
                         drag = Find(cur)
                         dragKind = If(Mode = 8 OrElse Mode = 9 OrElse Mode = 14, 8, 1)
@@ -123,8 +123,28 @@ Partial Public Class MetaDraw
                 Case 21
                     dragKind = 7 : EraseAt(e.Location)
             End Select
+        ElseIf e.Button = MouseButtons.Right AndAlso Mode = 11 AndAlso (EditFlags And Global.BTIS.MetaDraw.EditFlags.EFAllowObjectPopup) <> 0 Then
+            ObjectPopup(e.Location)
         End If
         MyBase.OnMouseDown(e)
+    End Sub
+
+    ''' <summary>The object menu of select mode: delete, bring to front or send to back.</summary>
+    Private Sub ObjectPopup(ByVal p As Point)
+        Dim hits As List(Of MDObj) = HitAll(p, False)
+        If hits.Count = 0 Then Return
+        Dim o As MDObj = hits(0)
+        If Not o.Selected Then SelectOnly(o)
+        Dim sel As List(Of MDObj) = Objs.FindAll(Function(x) x.Selected)
+        Dim m As New ContextMenuStrip()
+        m.Items.Add("Delete", Nothing, Sub() RemoveObject(ObjHandle.MDSelected))
+        m.Items.Add("Bring to Front", Nothing, Sub()
+                                                   Objs.RemoveAll(Function(x) sel.Contains(x)) : Objs.AddRange(sel) : Redisplay()
+                                               End Sub)
+        m.Items.Add("Send to Back", Nothing, Sub()
+                                                 Objs.RemoveAll(Function(x) sel.Contains(x)) : Objs.InsertRange(0, sel) : Redisplay()
+                                             End Sub)
+        m.Show(Me, p)
     End Sub
 
     Private Sub EraseAt(ByVal p As Point)
@@ -220,8 +240,16 @@ Partial Public Class MetaDraw
         If k <> 8 Then dragKind = 0
         Select Case k
             Case 1, 6
+                Dim r As RectangleF = Transform(LogicToClientMatrix(), drag.Bounds)
+                If k = 1 AndAlso drag.Type <> 10 AndAlso r.Width < 3 AndAlso r.Height < 3 Then
+                    ' A click without a drag leaves no object.
+                    Objs.Remove(drag) : cur = 0 : drag = Nothing
+                    RaiseChange(ChangeType.ObjectCount)
+                    Exit Select
+                End If
                 If drag.Type = 10 AndAlso drag.Bounds.Width < 2 Then drag.Bounds = New Rectangle(drag.Bounds.Location, New Size(mPicWidth \ 4, mPicHeight \ 10))
                 If drag.Type = 10 Then typing = drag
+                If k = 1 Then SelectOnly(drag)
                 cur = drag.Handle
                 RaiseChange(ChangeType.DrawCompleted)
             Case 2, 3, 4, 5
@@ -230,6 +258,11 @@ Partial Public Class MetaDraw
         If k <> 8 Then drag = Nothing
         Redisplay()
         MyBase.OnMouseUp(e)
+    End Sub
+
+    Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
+        If Mode = 0 AndAlso HotSpots AndAlso dragKind = 0 Then TrackHotSpot(New Point(-10000, -10000))
+        MyBase.OnMouseLeave(e)
     End Sub
 
     Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
@@ -246,8 +279,7 @@ Partial Public Class MetaDraw
             o.Pts.RemoveAt(o.Pts.Count - 1)
         End While
         o.FitBounds()
-        cur = o.Handle
-        Redisplay()
+        SelectOnly(o)
         RaiseChange(ChangeType.DrawCompleted)
     End Sub
 
@@ -264,6 +296,10 @@ Partial Public Class MetaDraw
         End If
         MyBase.OnKeyPress(e)
     End Sub
+
+    Protected Overrides Function IsInputChar(ByVal charCode As Char) As Boolean
+        Return typing IsNot Nothing OrElse MyBase.IsInputChar(charCode)
+    End Function
 
     Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
         Return ScrollKeyboard OrElse MyBase.IsInputKey(keyData)
@@ -287,7 +323,7 @@ Partial Public Class MetaDraw
             Dim v As RectangleF = View()
             Dim f As Single = CSng(Math.Pow(1.1, e.Delta / 120))
             mAutoScale = 0 : mXSize = v.Width * 15 * f : mYSize = v.Height * 15 * f
-            mXOfs = -v.X * 15 : mYOfs = -v.Y * 15
+            mXOfs = -(e.X - (e.X - v.X) * f) * 15 : mYOfs = -(e.Y - (e.Y - v.Y) * f) * 15
             Redisplay()
         End If
         MyBase.OnMouseWheel(e)

@@ -32,7 +32,7 @@ Partial Public Class MetaDraw
         If mBackPicture IsNot Nothing Then PaintBackPicture(g, area)
         If Flat IsNot Nothing Then g.DrawImage(Flat, v)
         Dim clip As Region = g.Clip
-        If (mOptions And PictureFlags.mdpPoNoClip) = 0 AndAlso Not full Then g.SetClip(v)
+        If (mOptions And PictureFlags.mdpPoNoClip) = 0 AndAlso Not full Then g.SetClip(v, CombineMode.Intersect)
         For Each o In list
             If o.Visible Then PaintObject(g, m, o, marks)
         Next
@@ -102,6 +102,12 @@ Partial Public Class MetaDraw
                 g.FillRectangle(If(o.Selected, Brushes.Black, Brushes.Gray), p.X - k / 2, p.Y - k / 2, k, k)
             Next
         End If
+        If marks AndAlso Mode = 12 Then
+            For Each p In o.Pts
+                Dim c As PointF = ToClient(p)
+                g.DrawRectangle(Pens.Blue, c.X - 3, c.Y - 3, 6, 6)
+            Next
+        End If
     End Sub
 
     Friend Shared Function Transform(ByVal m As Matrix, ByVal r As Rectangle) As RectangleF
@@ -129,6 +135,8 @@ Partial Public Class MetaDraw
                     End Using
                 End If
                 Dim br As Brush = FillBrush(o)
+                ' Hot areas are filled see-through, so the picture under them shows.
+                If (o.Status And Global.BTIS.MetaDraw.ObjStatus.MDHotArea) <> 0 AndAlso TypeOf br Is SolidBrush Then br = New SolidBrush(Color.FromArgb(80, DirectCast(br, SolidBrush).Color))
                 If br IsNot Nothing Then g.FillPath(br, path) : br.Dispose()
             End If
             Dim pen As Pen = LinePen(o, o.LineColor)

@@ -75,7 +75,7 @@ Partial Public Class MetaDraw
             overlayStart = If(source = PictureSource.psFile, 0, p.Objs.Count)
             For Each o In p.Objs
                 o.Handle = nextHandle : nextHandle += 1
-                o.Selected = source = PictureSource.psFile
+                o.Selected = False
                 Objs.Add(o)
             Next
             FitLinks()
@@ -83,7 +83,7 @@ Partial Public Class MetaDraw
             mPicWidth = Math.Max(p.Extent.Width, 1) : mPicHeight = Math.Max(p.Extent.Height, 1)
             mOrigW = p.OrigW : mOrigH = p.OrigH
             mXSize = p.OrigW : mYSize = p.OrigH
-            cur = If(source = PictureSource.psFile, CInt(ObjHandle.MDSelected), 0)
+            cur = If(source = PictureSource.psFile, CInt(ObjHandle.All), 0)
         End If
         Redisplay()
         RaiseChange(ChangeType.ObjectCount)
