@@ -78,11 +78,23 @@ Public Class MDObj
         End Get
     End Property
 
-    ''' <summary>The end points of a link: its joined objects' centres, or its own points.</summary>
+    ''' <summary>The end points of a link: where the line between its joined objects' centres
+    ''' leaves their bounds, or its own points.</summary>
     Public Function LinkEnds() As Point()
         Dim a As Point = If(LinkFrom IsNot Nothing, Center(LinkFrom.Bounds), Pts(0))
         Dim b As Point = If(LinkTo IsNot Nothing, Center(LinkTo.Bounds), Pts(Pts.Count - 1))
-        Return New Point() {a, b}
+        If Type <> 22 Then Return New Point() {a, b}
+        Return New Point() {Edge(LinkFrom, a, b), Edge(LinkTo, b, a)}
+    End Function
+
+    ''' <summary>The point where the line from c (the centre of o) toward p leaves o's bounds.</summary>
+    Private Shared Function Edge(ByVal o As MDObj, ByVal c As Point, ByVal p As Point) As Point
+        If o Is Nothing Then Return c
+        Dim dx As Double = p.X - c.X, dy As Double = p.Y - c.Y
+        Dim t As Double = 1
+        If dx <> 0 Then t = Math.Min(t, o.Bounds.Width / 2 / Math.Abs(dx))
+        If dy <> 0 Then t = Math.Min(t, o.Bounds.Height / 2 / Math.Abs(dy))
+        Return New Point(CInt(c.X + dx * t), CInt(c.Y + dy * t))
     End Function
 
     Public Shared Function Center(ByVal r As Rectangle) As Point
@@ -104,6 +116,7 @@ Public Class MDObj
     Public Sub SetBounds(ByVal r As Rectangle)
         Dim o As Rectangle = Bounds
         Dim sx As Double = If(o.Width = 0, 1, r.Width / o.Width), sy As Double = If(o.Height = 0, 1, r.Height / o.Height)
+        If Type = 3 Then Bounds = r : Return
         For i As Integer = 0 To Pts.Count - 1
             Pts(i) = New Point(CInt(r.Left + (Pts(i).X - o.Left) * sx), CInt(r.Top + (Pts(i).Y - o.Top) * sy))
         Next
@@ -112,6 +125,7 @@ Public Class MDObj
 
     Public Sub Offset(ByVal dx As Integer, ByVal dy As Integer)
         Bounds.Offset(dx, dy)
+        If Type = 3 Then Return
         For i As Integer = 0 To Pts.Count - 1
             Pts(i) = New Point(Pts(i).X + dx, Pts(i).Y + dy)
         Next
