@@ -51,7 +51,7 @@ Public Class Form1
     ''' <summary>
     ''' Toggles the timer, which freezes or resumes the colour cycle.
     ''' </summary>
-    Private Sub MDraw_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MDraw_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MDraw.Click
         If Timer1.Enabled Then Timer1.Enabled = False Else Timer1.Enabled = True
     End Sub
 
