@@ -177,7 +177,7 @@ Public Class frmMain
             Print(FNum, .CreateImageMap(MapName))
             ' The "#" reference must name the same map that CreateImageMap was given above, or the
             ' browser will find no map for the picture.
-            Print(FNum, vbNewLine & "<IMG src=""ImageMap.jpg"" ismap usemap=""#" & MapName & """>" & vbNewLine & vbNewLine & "</BODY></HTML>" & vbNewLine)
+            Print(FNum, vbNewLine & "<IMG src=""ImageMap.JPG"" ismap usemap=""#" & MapName & """>" & vbNewLine & vbNewLine & "</BODY></HTML>" & vbNewLine)
             FileClose(FNum)
             Me.UseWaitCursor = False
             'Open ImageMap with your browser
