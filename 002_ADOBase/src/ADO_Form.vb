@@ -205,6 +205,8 @@ Public Class ADO_Form
     Private Sub cmdRecNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRecNew.Click
         SaveChanges()
         BindingSource.AddNew()
+        ' Mono's BindingSource stays on the old row after AddNew; this makes the new row current.
+        BindingSource.MoveLast()
         ' Marks the blank new record as changed so it gets stored on the next save or move.
         m_bChanged = True
     End Sub

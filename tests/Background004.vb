@@ -1,0 +1,65 @@
+Public Class Background004
+    Inherits FormTest
+
+    <Fact>
+    Public Sub Start_LoadsSignAndBackPicture_TimerCyclesBorderAndBackColours()
+        Dim f = Open("Background.Form1"), md = MDOf(f)
+        Assert.True(md.ObjCount(ObjHandle.All) > 0)
+        Assert.NotNull(md.BackPicture)
+        Dim c = md.PicBorderColor.ToArgb() & md.PicBackColor.ToArgb()
+        Pump(400)
+        Assert.NotEqual(c, md.PicBorderColor.ToArgb() & md.PicBackColor.ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub GradientAlignmentPictureOptionsAndZoomBar()
+        Dim f = Open("Background.Form1"), md = MDOf(f)
+        Ctl(Of RadioButton)(f, "rbGradTop").Checked = True
+        Assert.Equal(GradientStyle.GradientTopBottom, md.GradientStyle)
+        Ctl(Of RadioButton)(f, "rvAlignS").Checked = True
+        Assert.Equal(BackPictureAlignments.mdpAlStretch, md.BackPictureAlignment)
+        Dim cbPicture = Ctl(Of CheckBox)(f, "cbPicture"), cbFull = Ctl(Of CheckBox)(f, "cbFull")
+        cbPicture.Checked = Not cbPicture.Checked
+        Assert.Equal(cbPicture.Checked, (md.PictureOptions And PictureFlags.mdpPoCenter) <> 0)
+        Assert.Equal(cbPicture.Checked, cbFull.Enabled)
+        cbFull.Checked = Not cbFull.Checked
+        Assert.Equal(cbFull.Checked, (md.PictureOptions And PictureFlags.mdpPoFullDraw) <> 0)
+        Invoke(Ctl(Of ScrollBar)(f, "sbZoom"), "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 150))
+        Assert.Equal("150%", Ctl(Of Label)(f, "lblZoom").Text)
+        Assert.Equal(md.OrigWidth * 1.5, md.PicXSize, 0)
+    End Sub
+
+    <Fact>
+    Public Sub LoadPictureAndBackPictureFromFiles_ClearBackPicture_MinimumSize()
+        Dim f = Open("Background.Form1"), md = MDOf(f)
+        Dim png = IO.Path.Combine(IO.Path.GetTempPath(), "bg004.png")
+        Using b As New Bitmap(40, 30)
+            b.Save(png, Imaging.ImageFormat.Png)
+        End Using
+        Dim wmf = IO.Path.Combine(Root(), "006_Create", "src", "Image.WMF"), size = md.OrigWidth & "x" & md.OrigHeight
+        Dim came = Answer("", ChooseFile(wmf))
+        Click(f, "btnLoadPicture")
+        Assert.True(came())
+        Assert.Equal(wmf, md.Tag)
+        Assert.NotEqual(size, md.OrigWidth & "x" & md.OrigHeight)
+        came = Answer("", ChooseFile(png))
+        Click(f, "btnLoadBP")
+        Assert.True(came())
+        Assert.Equal(40, md.BackPicture.Width)
+        Click(f, "btnClearBP")
+        Assert.Null(md.BackPicture)
+        f.Width = 50 : f.Height = 50
+        Assert.Equal(CLng(Get_(f, "iInitSize")), CLng(f.Width))
+        Assert.Equal(300, f.Height)
+    End Sub
+
+    <Fact>
+    Public Sub ClickingTheDrawingFreezesAndResumesTheColourCycle()
+        Dim f = Open("Background.Form1"), md = MDOf(f), t = Ctl(Of Timer)(f, "Timer1")
+        Dim was = t.Enabled
+        ClickAt(md, New Point(20, 20))
+        Assert.NotEqual(was, t.Enabled)
+        ClickAt(md, New Point(20, 20))
+        Assert.Equal(was, t.Enabled)
+    End Sub
+End Class
