@@ -13,6 +13,14 @@ Public Class DriveListBox
         Next
     End Sub
 
+    ''' <summary>The full path of an existing folder, without a trailing separator.</summary>
+    Friend Shared Function FullDir(value As String) As String
+        Dim p = New DirectoryInfo(value).FullName
+        If p.Length > System.IO.Path.GetPathRoot(p).Length Then p = p.TrimEnd(System.IO.Path.DirectorySeparatorChar)
+        If Not Directory.Exists(p) Then Throw New DirectoryNotFoundException("Path not found: " & value)
+        Return p
+    End Function
+
     Public ReadOnly Property Drive As String
         Get
             Return If(SelectedIndex < 0, "", CStr(SelectedItem))
@@ -37,9 +45,7 @@ Public Class DirListBox
             Return _path
         End Get
         Set(value As String)
-            Dim p = New DirectoryInfo(value).FullName
-            If p.Length > System.IO.Path.GetPathRoot(p).Length Then p = p.TrimEnd(System.IO.Path.DirectorySeparatorChar)
-            If Not Directory.Exists(p) Then Throw New DirectoryNotFoundException("Path not found: " & value)
+            Dim p = DriveListBox.FullDir(value)
             If p = _path Then Return
             Fill(p)
             RaiseEvent Change(Me, EventArgs.Empty)
@@ -103,9 +109,7 @@ Public Class FileListBox
             Return _path
         End Get
         Set(value As String)
-            Dim p = New DirectoryInfo(value).FullName
-            If p.Length > System.IO.Path.GetPathRoot(p).Length Then p = p.TrimEnd(System.IO.Path.DirectorySeparatorChar)
-            If Not Directory.Exists(p) Then Throw New DirectoryNotFoundException("Path not found: " & value)
+            Dim p = DriveListBox.FullDir(value)
             _path = p
             Fill()
         End Set
