@@ -174,11 +174,11 @@ Module Pointer
         Drag(md, p.X, p.Y, q.X, q.Y)
     End Sub
 
-    ''' <summary>The repository's root, found from the test assembly's folder.</summary>
     Sub Near(e As Rectangle, a As Rectangle, Optional tol As Integer = 4)
         Assert.True(Math.Abs(e.Left - a.Left) <= tol AndAlso Math.Abs(e.Top - a.Top) <= tol AndAlso Math.Abs(e.Right - a.Right) <= tol AndAlso Math.Abs(e.Bottom - a.Bottom) <= tol, "expected " & e.ToString() & ", got " & a.ToString())
     End Sub
 
+    ''' <summary>The repository's root, found from the test assembly's folder.</summary>
     Function Root() As String
         Dim d = AppDomain.CurrentDomain.BaseDirectory
         Do Until IO.File.Exists(IO.Path.Combine(d, "MetaDrawSamples.slnx"))
