@@ -86,8 +86,6 @@ Partial Public Class MetaDraw
             cur = If(source = PictureSource.psFile, CInt(ObjHandle.All), 0)
         End If
         Redisplay()
-        RaiseChange(ChangeType.ObjectCount)
-        RaiseChange(ChangeType.CurrentChanged)
     End Sub
 
     Friend Shared Function ReadPicture(ByVal data As Byte()) As Pic
