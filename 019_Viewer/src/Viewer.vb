@@ -17,6 +17,8 @@ Public Class Viewer
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lstFile.Pattern = "*.emf;*.wmf;*.bmp;*.dib;*.ico;*.jpg;*.jpeg;*.gif;*.tiff;*.exif;*.png;*.mdp;*.dxf"
+        ' Mono scales the controls after the form's first Resize, so they are laid out once more.
+        Form1_Resize(Me, EventArgs.Empty)
     End Sub
 
     Private Sub lstFile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstFile.SelectedIndexChanged
