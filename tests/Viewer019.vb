@@ -23,6 +23,7 @@ Public Class Viewer019
         Dim f = Open("Viewer.Viewer"), md = MDOf(f, "MetaDraw"), d = Folder()
         Dim drives = Ctl(Of ComboBox)(f, "lstDrive"), dir = Get_(f, "lstDir")
         Assert.Contains("/", drives.Items.Cast(Of String))
+        Assert.True(drives.Right <= f.ClientSize.Width AndAlso md.Right <= drives.Left, "the lists stand beside the drawing")
         Get_(f, "lstDir").GetType().GetProperty("Path").SetValue(Get_(f, "lstDir"), d)
         Assert.Equal({"bad.jpg", "image.wmf", "pic.png"}, Files(f).OrderBy(Function(s) s).ToArray())
         Dim lst = Ctl(Of ListBox)(f, "lstFile")
