@@ -66,7 +66,7 @@ Public Class ADOBase002
     End Sub
 
     <Fact>
-    Public Sub DeleteRowNewRowAndSave_AreThereAfterARestart_NewRowGetsItsId()
+    Public Sub DeleteRowNewRowAndSave_AreThereAfterARestart_NewRowGetsItsIdAndSavesAgainInPlace()
         Dim f = Open("ADO_Base.ADO_Form"), md = MDOf(f, "MetaDraw"), bs = Rows(f)
         Dim id = Function(i As Integer) CInt(CType(bs(i), Data.DataRowView)("id"))
         Dim n = bs.Count, ids = Enumerable.Range(0, n).Select(id).ToList()
@@ -81,11 +81,13 @@ Public Class ADOBase002
         Click(f, "cmdSave")
         Dim newId = id(n - 1)
         Assert.True(newId > ids.Max())
+        Click(f, "cmdEdit_8") : DragL(md, 100, 100, 300, 300)
+        Click(f, "cmdSave")
         f.Dispose()
         f = Open("ADO_Base.ADO_Form") : md = MDOf(f, "MetaDraw") : bs = Rows(f)
         Assert.Equal(ids.Skip(1).Concat({newId}), Enumerable.Range(0, bs.Count).Select(id))
         Click(f, "cmdNavigate_3")
-        Assert.Equal({ObjectTypes.mdEllipse}, Each_(md, Function(m) m.ObjType))
+        Assert.Equal({ObjectTypes.mdEllipse, ObjectTypes.mdRect}, Each_(md, Function(m) m.ObjType))
     End Sub
 
     <Fact>

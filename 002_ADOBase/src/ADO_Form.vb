@@ -245,7 +245,7 @@ Public Class ADO_Form
     ''' that were updated or deleted are left alone.
     ''' </summary>
     Private Shared Sub OnRowUpdated(ByVal sender As Object, _
-            ByVal args As System.Data.OleDb.OleDbRowUpdatedEventArgs)
+            ByVal args As OleDbRowUpdatedEventArgs)
 
         Dim iID As Integer = 0
         Dim idCmd As OleDbCommand = New OleDbCommand( _

@@ -1,7 +1,5 @@
 ' Stand-in for the Jet OLE DB provider (System.Data.OleDb), written for these sample programs.
 ' The data lives in a SQLite file through Mono.Data.Sqlite; global types take precedence over Imports System.Data.OleDb.
-Imports System.Reflection
-Imports System.Runtime.InteropServices
 Imports Mono.Data.Sqlite
 
 Public Class OleDbConnection
@@ -135,40 +133,30 @@ End Class
 
 Public Class OleDbDataAdapter
     Inherits DbDataAdapter
-    Public Event RowUpdated As OleDb.OleDbRowUpdatedEventHandler
-
-    ' The form reads args.Command.Connection through Mono's own OleDbRowUpdatedEventArgs and OleDbCommand, which are
-    ' sealed and throw NotImplementedException; their two getters are redirected (x86-64 jump) to ones that work.
-    Shared Sub New()
-        Dim f = BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly
-        Redirect(GetType(OleDb.OleDbRowUpdatedEventArgs).GetMethod("get_Command", f), NameOf(ArgsCommand))
-        Redirect(GetType(OleDb.OleDbCommand).GetMethod("get_Connection", f), NameOf(CommandConnection))
-    End Sub
-    Private Shared Sub Redirect(target As MethodInfo, name As String)
-        Dim repl = GetType(OleDbDataAdapter).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static)
-        Runtime.CompilerServices.RuntimeHelpers.PrepareMethod(target.MethodHandle)
-        Runtime.CompilerServices.RuntimeHelpers.PrepareMethod(repl.MethodHandle)
-        Dim code As Byte() = {&H48, &HB8, 0, 0, 0, 0, 0, 0, 0, 0, &HFF, &HE0} ' mov rax, repl; jmp rax
-        BitConverter.GetBytes(repl.MethodHandle.GetFunctionPointer().ToInt64()).CopyTo(code, 2)
-        Marshal.Copy(code, 0, target.MethodHandle.GetFunctionPointer(), code.Length)
-    End Sub
-    Private Shared Function ArgsCommand(args As RowUpdatedEventArgs) As Object
-        Return args.Command
-    End Function
-    Private Shared Function CommandConnection(command As DbCommand) As Object
-        Return command.Connection
-    End Function
+    Public Event RowUpdated As OleDbRowUpdatedEventHandler
 
     Public Sub New(selectCommand As OleDbCommand)
         Me.SelectCommand = selectCommand
     End Sub
     Protected Overrides Function CreateRowUpdatedEvent(dataRow As DataRow, command As IDbCommand,
             statementType As StatementType, tableMapping As DataTableMapping) As RowUpdatedEventArgs
-        Dim args = Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(OleDb.OleDbRowUpdatedEventArgs))
-        GetType(RowUpdatedEventArgs).GetConstructors()(0).Invoke(args, {dataRow, command, statementType, tableMapping})
-        Return DirectCast(args, RowUpdatedEventArgs)
+        Return New OleDbRowUpdatedEventArgs(dataRow, command, statementType, tableMapping)
     End Function
     Protected Overrides Sub OnRowUpdated(value As RowUpdatedEventArgs)
-        RaiseEvent RowUpdated(Me, DirectCast(value, OleDb.OleDbRowUpdatedEventArgs))
+        RaiseEvent RowUpdated(Me, DirectCast(value, OleDbRowUpdatedEventArgs))
     End Sub
+End Class
+
+Public Delegate Sub OleDbRowUpdatedEventHandler(sender As Object, e As OleDbRowUpdatedEventArgs)
+
+Public Class OleDbRowUpdatedEventArgs
+    Inherits RowUpdatedEventArgs
+    Public Sub New(dataRow As DataRow, command As IDbCommand, statementType As StatementType, tableMapping As DataTableMapping)
+        MyBase.New(dataRow, command, statementType, tableMapping)
+    End Sub
+    Public Shadows ReadOnly Property Command As OleDbCommand
+        Get
+            Return DirectCast(MyBase.Command, OleDbCommand)
+        End Get
+    End Property
 End Class
