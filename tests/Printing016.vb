@@ -4,8 +4,8 @@ Public Class Printing016
     ''' <summary>The PDF printer's folder (cups-pdf, the default printer set up by .ci/run).</summary>
     Shared ReadOnly Out As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ''' <summary>Runs a print and returns the page count of the PDF it produced.</summary>
-    Shared Function PagesPrintedBy(act As Action) As Integer
+    ''' <summary>Runs a print and returns the PDF it produced, less its dates and id.</summary>
+    Shared Function PdfPrintedBy(act As Action) As String
         Dim before = If(IO.Directory.Exists(Out), IO.Directory.GetFiles(Out, "*.pdf"), {})
         act()
         Dim t = Environment.TickCount
@@ -14,20 +14,26 @@ Public Class Printing016
             If made.Length > 0 Then
                 Threading.Thread.Sleep(1000)
                 Dim pdf = Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(made(0)))
-                Return Text.RegularExpressions.Regex.Matches(pdf, "/Type\s*/Page[^s]").Count
+                Return Text.RegularExpressions.Regex.Replace(pdf, "/(CreationDate|ModDate)\([^)]*\)|/ID \[[^]]*\]", "")
             End If
             Threading.Thread.Sleep(200)
         Loop
-        Return 0
+        Return ""
+    End Function
+
+    Shared Function Pages(pdf As String) As Integer
+        Return Text.RegularExpressions.Regex.Matches(pdf, "/Type\s*/Page[^s]").Count
     End Function
 
     <Fact>
-    Public Sub Print_GivesThreePages_QuickPrint_PrintsTheWholePictureOnOne()
+    Public Sub Print_GivesThreePages_TheSameAgain_QuickPrint_PrintsTheWholePictureOnOne()
         Dim f = Open("Printing.frmPrint"), md = MDOf(f)
         Assert.True(md.ObjCount(ObjHandle.All) > 0, "Image.WMF loaded")
-        Assert.Equal(3, PagesPrintedBy(Sub() Click(f, "btnPrint")))
+        Dim first = PdfPrintedBy(Sub() Click(f, "btnPrint"))
+        Assert.Equal(3, Pages(first))
         Assert.Equal(3, CInt(Get_(f, "m_nPage")))
-        Assert.Equal(1, PagesPrintedBy(Sub() Click(f, "btnQuickPrint")))
+        Assert.Equal(first, PdfPrintedBy(Sub() Click(f, "btnPrint")))
+        Assert.Equal(1, Pages(PdfPrintedBy(Sub() Click(f, "btnQuickPrint"))))
     End Sub
 
     <Fact>

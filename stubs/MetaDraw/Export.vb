@@ -19,10 +19,10 @@ Partial Public Class MetaDraw
         Dim ow As Single = OrigWidth, oh As Single = OrigHeight
         Dim src As New RectangleF(0, 0, ow, oh)
         If (ExportOptions And ExportFlags.SetSrcRect) <> 0 AndAlso ClipWidth > 0 AndAlso ClipHeight > 0 Then src = New RectangleF(ClipLeft, ClipTop, ClipWidth, ClipHeight)
-        ' Page units per inch: Display is 1/100 inch on printers (the high resolutions), a pixel elsewhere.
+        ' Page units per inch: g is a printer's page, whose Display unit is 1/100 inch at any resolution.
         Dim perInch As Single = g.DpiX
         Select Case g.PageUnit
-            Case GraphicsUnit.Display : If g.DpiX >= 250 Then perInch = 100
+            Case GraphicsUnit.Display : perInch = 100
             Case GraphicsUnit.Point : perInch = 72
             Case GraphicsUnit.Inch : perInch = 1
             Case GraphicsUnit.Document : perInch = 300
