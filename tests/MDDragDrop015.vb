@@ -27,6 +27,11 @@ Public Class MDDragDrop015
         md.Current = ObjHandle.MDSelected
         If md.ObjCount(ObjHandle.MDSelected) = 0 Then md.ObjMove(ObjMove.MDLast)
         Near(New Rectangle(md.ClientToLogic(q), Size.Empty), New Rectangle(Centre(md.ObjGetBounds(0)), Size.Empty), 2 * md.PicWidth \ md.ClientSize.Width + 2)
+        ' A dropped 64x64 picture keeps its own size and shape where it lands.
+        q = New Point(md.ClientSize.Width * 2 \ 3, md.ClientSize.Height * 2 \ 3)
+        DropData(md, q, New DataObject(DataFormats.FileDrop, {IO.Path.Combine(Root(), "004_Background", "src", "BEANY.PNG")}))
+        md.Current = ObjHandle.MDSelected
+        Near(New Rectangle(q.X - 32, q.Y - 32, 64, 64), md.ObjGetBounds(CoordType.sdDevice), 3)
     End Sub
 
     <Fact>

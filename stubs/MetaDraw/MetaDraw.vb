@@ -197,7 +197,7 @@ Partial Public Class MetaDraw
     End Property
     Public Property OrigWidth As Single
         Get
-            Return If(mOrigW > 0, mOrigW, ClientSize.Width * 15.0F)
+            Return If(mOrigW > 0, mOrigW, If(mXSize > 0, mXSize, ClientSize.Width * 15.0F))
         End Get
         Set(ByVal value As Single)
             mOrigW = value
@@ -205,7 +205,7 @@ Partial Public Class MetaDraw
     End Property
     Public Property OrigHeight As Single
         Get
-            Return If(mOrigH > 0, mOrigH, ClientSize.Height * 15.0F)
+            Return If(mOrigH > 0, mOrigH, If(mYSize > 0, mYSize, ClientSize.Height * 15.0F))
         End Get
         Set(ByVal value As Single)
             mOrigH = value
