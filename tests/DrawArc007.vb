@@ -18,17 +18,20 @@ Public Class DrawArc007
     End Sub
 
     <Fact>
-    Public Sub Arc_WithTwoDashDotRadiusLines_ThenVertexEdit_ThenClear()
+    Public Sub Arc_FromCentreRadiusAndAngles_WithTwoDashDotLinesFromTheCentre_ThenVertexEdit_ThenClear()
         Dim f = Open("DrawArc.DrawArc"), md = MDOf(f, "MetaDraw1")
         SetText(f, "txtX0", "500", "txtY0", "500", "txtRadius", "200", "edtStartAngleDegrees", "0", "edtEndAngleDegrees", "90")
         Click(f, "CmdCreateArc")
         Assert.Equal({ObjectTypes.Arcs, ObjectTypes.Lines, ObjectTypes.Lines}, Each_(md, Function(m) m.ObjType))
         Assert.Equal({LineStyle.DashDot, LineStyle.DashDot}, Each_(md, Function(m) m.LineStyle).Skip(1).ToArray())
-        Dim lines = Each_(md, Function(m) m.ObjGetBounds(0)).Skip(1).ToArray()
-        Dim corners = Function(r As Rectangle) {r.Location, New Point(r.Right, r.Top), New Point(r.Left, r.Bottom), New Point(r.Right, r.Bottom)}
-        Assert.Contains(New Point(600, 500), corners(lines(0)))
-        Assert.Contains(New Point(500, 400), corners(lines(1)))
-        Assert.NotEmpty(corners(lines(0)).Intersect(corners(lines(1))))
+        Dim b = Each_(md, Function(m) m.ObjGetBounds(0))
+        Assert.Equal(New Rectangle(300, 300, 400, 400), b(0))
+        Assert.Equal({Rectangle.FromLTRB(500, 500, 600, 500), Rectangle.FromLTRB(500, 400, 500, 500)}, b.Skip(1))
+        ' The arc is the quarter between 0 and 90 degrees: hit at 45, not at 135 or 270.
+        md.ObjMove(ObjMove.MoveFirst)
+        Dim d = md.ObjGetBounds(CoordType.sdDevice)
+        Dim hits = Function(deg As Double) md.ObjectsHitTest(New Point(CInt(d.X + d.Width / 2 * (1 + Math.Cos(deg * Math.PI / 180))), CInt(d.Y + d.Height / 2 * (1 - Math.Sin(deg * Math.PI / 180)))))
+        Assert.Equal({1, 0, 0}, {hits(45), hits(135), hits(270)})
         Assert.Equal(EditMode.VertexEdit, md.EditMode)
         Click(f, "cmdClear")
         Assert.Equal(0, md.ObjCount(ObjHandle.All))

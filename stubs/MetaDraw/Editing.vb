@@ -162,7 +162,8 @@ Partial Public Class MetaDraw
             Case 1
                 drag.Bounds = Rectangle.FromLTRB(Math.Min(dragFrom.X, l.X), Math.Min(dragFrom.Y, l.Y), Math.Max(dragFrom.X, l.X), Math.Max(dragFrom.Y, l.Y))
                 If drag.Type = 1 Then drag.Pts(1) = l : drag.FitBounds()
-                If drag.Type >= 5 AndAlso drag.Type <= 7 Then
+                If drag.Type = 5 Then drag.SetArcEnds(dragFrom, l)
+                If drag.Type >= 6 AndAlso drag.Type <= 7 Then
                     Dim b As Rectangle = drag.Bounds
                     drag.Pts.Clear() : drag.Pts.AddRange({New Point(b.Right, b.Top + b.Height \ 2), New Point(b.Left + b.Width \ 2, b.Top)})
                 End If

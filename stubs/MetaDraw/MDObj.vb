@@ -131,6 +131,16 @@ Public Class MDObj
         Next
     End Sub
 
+    ''' <summary>Makes an arc the quarter ellipse from a to b: its centre is (a.X, b.Y), its radii
+    ''' |b.X - a.X| and |a.Y - b.Y|.</summary>
+    Public Sub SetArcEnds(ByVal a As Point, ByVal b As Point)
+        Dim rx As Integer = Math.Abs(b.X - a.X), ry As Integer = Math.Abs(a.Y - b.Y)
+        Bounds = New Rectangle(a.X - rx, b.Y - ry, 2 * rx, 2 * ry)
+        Pts.Clear()
+        ' ArcAngles sweeps counter-clockwise from the first point to the second: the quarter one.
+        If (a.Y > b.Y) = (b.X > a.X) Then Pts.AddRange({a, b}) Else Pts.AddRange({b, a})
+    End Sub
+
     ''' <summary>Start and sweep angles of an arc, sector or chord from its two points.</summary>
     Public Sub ArcAngles(ByRef start As Single, ByRef sweep As Single)
         If Pts.Count < 2 Then start = 0 : sweep = -90 : Return

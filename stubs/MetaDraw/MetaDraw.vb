@@ -403,6 +403,7 @@ Partial Public Class MetaDraw
         o.Bounds = Rectangle.FromLTRB(Math.Min(left, right), Math.Min(top, bottom), Math.Max(left, right), Math.Max(top, bottom))
         o.Pts.Clear()
         If o.IsPointShape Then o.Pts.AddRange({New Point(left, top), New Point(right, bottom)})
+        If o.Type = 5 Then o.SetArcEnds(New Point(left, top), New Point(right, bottom))
         If o.Type = 1 Then
             ' A line joins the vertex of the last object whose end link style is Output.
             o.LinkFrom = Objs.FindLast(Function(x) x.LinkStyle(1) = Global.BTIS.MetaDraw.LinkStyle.Output AndAlso (x.LinkFlags(1) And Global.BTIS.MetaDraw.LinkFlags.AttachToVertex) <> 0)
