@@ -42,10 +42,15 @@ Public Class Animate003
     End Sub
 
     <Fact>
-    Public Sub ZoomAndSpeedBars_DoubleClickSwapsHorseAndBat_Quit()
+    Public Sub ZoomBarKeepsThePictureCentred_SpeedBar_DoubleClickSwapsHorseAndBat_Quit()
         Dim f = Open("Animate.frmAnimante"), md = MDOf(f)
-        Invoke(Ctl(Of ScrollBar)(f, "scrZoom"), "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 200))
-        Assert.Equal(md.OrigWidth * 2, md.PicXSize, 0)
+        For Each zoom In {200, 50}
+            Invoke(Ctl(Of ScrollBar)(f, "scrZoom"), "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, zoom))
+            Assert.Equal(md.OrigWidth * zoom / 100, md.PicXSize, 0)
+            ' The picture's centre stays at the control's centre.
+            Dim c = md.ClientToLogic(New Point(md.ClientSize.Width \ 2, md.ClientSize.Height \ 2))
+            Near(New Rectangle(md.PicLeft + md.PicWidth \ 2, md.PicTop + md.PicHeight \ 2, 0, 0), New Rectangle(c, Size.Empty), CInt(md.PicWidth * 15 / md.PicXSize) + 1)
+        Next
         Invoke(Ctl(Of ScrollBar)(f, "scrSpeed"), "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 77))
         Assert.Equal(77, Ctl(Of Timer)(f, "MyTimer").Interval)
         Dim horse = md.OrigWidth & "x" & md.OrigHeight & ":" & md.ObjCount(ObjHandle.All)

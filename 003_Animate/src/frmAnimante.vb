@@ -63,10 +63,10 @@ Partial Public Class frmAnimante
             MDraw.Redraw = False
             MDraw.PicXSize = MDraw.OrigWidth * Zm
             MDraw.PicYSize = MDraw.OrigHeight * Zm
-            ' For example, PicXSize 600 and Width 316 give an offset of 142, which centres the
-            ' picture.
-            MDraw.PicXOfs = (MDraw.PicXSize / 2) - (MDraw.Width / 2)
-            MDraw.PicYOfs = (MDraw.PicYSize / 2) - (MDraw.Height / 2)
+            ' For example, PicXSize 6000 and ClientWidth 4740 (twips) give an offset of 630, which
+            ' centres the picture.
+            MDraw.PicXOfs = (MDraw.PicXSize / 2) - (MDraw.ClientWidth / 2)
+            MDraw.PicYOfs = (MDraw.PicYSize / 2) - (MDraw.ClientHeight / 2)
             MDraw.Redraw = True
         End If
         cenX = MDraw.PicLeft + MDraw.PicWidth / 2

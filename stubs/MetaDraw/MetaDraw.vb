@@ -269,6 +269,12 @@ Partial Public Class MetaDraw
             Return ClientSize.Width * 15
         End Get
     End Property
+    ''' <summary>Height of the drawing area in twips.</summary>
+    Public ReadOnly Property ClientHeight As Integer
+        Get
+            Return ClientSize.Height * 15
+        End Get
+    End Property
 
     ''' <summary>Where the picture's logical extent is shown, in client pixels.</summary>
     Friend Function View() As RectangleF
