@@ -8,6 +8,8 @@ Public Class Lamp011
         Ctl(Of RadioButton)(f, "rbtnLightOff").Checked = True
         Assert.Equal(Color.DarkGray, md.PicBackColor)
         Assert.All(Each_(md, Function(m) m.FillColor), Sub(c) Assert.Equal(Color.DarkGreen.ToArgb(), c.ToArgb()))
+        Mouse(md, "Move", 0, 0, MouseButtons.None)
+        Assert.All(Each_(md, Function(m) m.ObjShadow), Sub(s) Assert.Equal(ObjShadow.None, s))
         Ctl(Of RadioButton)(f, "rbtnLightOn").Checked = True
         Assert.Equal(Color.LightGray, md.PicBackColor)
         Assert.All(Each_(md, Function(m) m.LineColor), Sub(c) Assert.Equal(Color.Green.ToArgb(), c.ToArgb()))

@@ -121,7 +121,7 @@ Public Class Form1
 
 
         ' Set Shadow Style
-        If (rbtnShadowStyleNone.Checked = True) Then
+        If (rbtnShadowStyleNone.Checked = True) OrElse Not rbtnLightOn.Checked Then
             eShadowStyle = BTIS.MetaDraw.ObjShadow.None
         ElseIf (rbtnShadowStyleNormal.Checked = True) Then
             eShadowStyle = BTIS.MetaDraw.ObjShadow.Normal
