@@ -50,6 +50,25 @@ Public Class Links013
     End Sub
 
     <Fact>
+    Public Sub SelectingALink_KeepsItsColour_AlsoOneFromChangeColors()
+        Dim f = Open("Links.frmLinkDemo"), md = MDOf(f), cbColor = Ctl(Of ComboBox)(f, "cbColor")
+        md.EditMode = EditMode.mdSelect
+        For Each recolour In {False, True}
+            If recolour Then Click(f, "btnLnkColor")
+            Dim l = LinkBounds(md)(0)
+            md.ObjMove(ObjMove.MoveFirst)
+            Do Until md.ObjType = ObjectTypes.mdLink
+                md.ObjMove(ObjMove.MoveNext)
+            Loop
+            Dim colour = md.LineColor.ToArgb()
+            ClickAt(md, New Point(3, 3))
+            ClickAt(md, ClientOf(md, l.Left + l.Width \ 2, l.Top + l.Height \ 2))
+            Assert.Equal(colour, md.LineColor.ToArgb())
+            Assert.Equal(colour, Color.FromName(CStr(cbColor.SelectedItem)).ToArgb())
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ChangeColorsStyleWidthAndMove_ChangeTheSelectedLinks()
         Dim f = Open("Links.frmLinkDemo"), md = MDOf(f)
         For Each b In {"btnLnkColor", "bntLnkStyle", "btnWidth"}

@@ -30,17 +30,20 @@ Public Class frmLinkDemo
     Private Sub UpdateComboBoxes()
         Dim j As Integer
         Dim bEnable As Boolean
+        Dim clrLine As Color
 
         bEnable = False
 
         ' The combos are only enabled when something is selected and the current object is a link.
         If (MDraw.ObjCount(mdAll) > 0) AndAlso (MDraw.ObjType = mdLink) Then
             ' Index 0 is kept when the line color matches no known color. If several entries
-            ' match, the last one wins.
+            ' match, the last one wins. The color is read first, since each index change
+            ' recolors the link.
+            clrLine = MDraw.LineColor
             cbColor.SelectedIndex = 0
             For j = 0 To m_arrColorValues.Length - 1
-                If (MDraw.LineColor = _
-                       Color.FromKnownColor(CType(m_arrColorValues(j), KnownColor))) Then
+                If (clrLine.ToArgb() = _
+                       Color.FromKnownColor(CType(m_arrColorValues(j), KnownColor)).ToArgb()) Then
                     cbColor.SelectedIndex = j
                 End If
             Next j
