@@ -50,13 +50,18 @@ Public Class Viewer019
     End Sub
 
     <Fact>
-    Public Sub FitToWindowAndZoom_ToolbarEditModes_ColorRecoloursSelectionAndTop()
+    Public Sub FitToWindowThenZoomFromTheFittedRatio_ToolbarEditModes_ColorRecoloursSelectionAndTop()
         Dim f = Open("Viewer.Viewer"), md = MDOf(f, "MetaDraw"), d = Folder()
         Get_(f, "lstDir").GetType().GetProperty("Path").SetValue(Get_(f, "lstDir"), d)
-        Ctl(Of ListBox)(f, "lstFile").SelectedIndex = Array.IndexOf(Files(f), "image.wmf")
         Dim fit = Ctl(Of CheckBox)(f, "chkFitToWindow"), zoom = Ctl(Of NumericUpDown)(f, "nupdZoom")
-        fit.Checked = True : fit.Checked = False
-        zoom.Value = If(zoom.Value = 2D, 1.5D, 2D)
+        fit.Checked = True
+        For Each name In {"pic.png", "image.wmf"}
+            Ctl(Of ListBox)(f, "lstFile").SelectedIndex = Array.IndexOf(Files(f), name)
+        Next
+        fit.Checked = False
+        Assert.Equal(Math.Min(10, md.ClientWidth / md.OrigWidth), CDbl(zoom.Value), 3)
+        Assert.Equal(md.OrigWidth * CSng(zoom.Value), md.PicXSize, 0)
+        zoom.DownButton()
         Assert.Equal(md.OrigWidth * CSng(zoom.Value), md.PicXSize, 0)
         fit.Checked = True
         Assert.Equal(BTIS.MetaDraw.AutoScaleMode.ASM_FIT_WIDTH_HEIGHT, md.AutoScale)

@@ -57,7 +57,7 @@ Public Class Viewer
         If chkFitToWindow.Checked Then
             MetaDraw.AutoScale = BTIS.MetaDraw.AutoScaleMode.ASM_FIT_WIDTH_HEIGHT
             ' Shows the width ratio only. Example: ClientWidth 300 and OrigWidth 600 give 0.5.
-            nupdZoom.Text = CStr(MetaDraw.ClientWidth / MetaDraw.OrigWidth)
+            nupdZoom.Value = Math.Min(Math.Max(CDec(MetaDraw.ClientWidth / MetaDraw.OrigWidth), nupdZoom.Minimum), nupdZoom.Maximum)
         Else
             MetaDraw.AutoScale = BTIS.MetaDraw.AutoScaleMode.ASM_NONE
             If IsNumeric(nupdZoom.Value) Then
