@@ -57,12 +57,15 @@ Public Class MapData014
     End Sub
 
     <Fact>
-    Public Sub DensityCheckbox_ShadesStatesByPopulation()
+    Public Sub DensityCheckbox_TickedAtStartWithTheStatesShaded_ShadesStatesByPopulation()
         Dim f = Open("MapData.frmMapData"), md = MDOf(f, "MetaDraw1"), chk = Ctl(Of CheckBox)(f, "chkShow")
+        Dim shades = Function() Each_(md, Function(m) If(m.ObjTags("StateName") <> "", m.FillStyle & "/" & m.BackColor.ToArgb(), Nothing)).Where(Function(s) s IsNot Nothing).ToArray()
+        Dim atStart = shades()
+        Assert.True(chk.Checked)
         chk.Checked = False
         chk.Checked = True
-        Dim styles = Each_(md, Function(m) If(m.ObjTags("StateName") <> "", m.FillStyle.ToString(), Nothing)).Where(Function(s) s IsNot Nothing).ToArray()
-        Assert.True(styles.Distinct().Count() >= 3, String.Join(",", styles))
+        Assert.Equal(atStart, shades())
+        Assert.True(atStart.Distinct().Count() >= 3, String.Join(",", atStart))
         chk.Checked = False
         Assert.All(Each_(md, Function(m) If(m.ObjTags("StateName") <> "", m.FillStyle, FillStyle.fsStcTransparent)), Sub(s) Assert.Equal(FillStyle.fsStcTransparent, s))
     End Sub
