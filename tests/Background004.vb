@@ -18,6 +18,27 @@ Public Class Background004
         Assert.Equal(GradientStyle.GradientTopBottom, md.GradientStyle)
         Ctl(Of RadioButton)(f, "rvAlignS").Checked = True
         Assert.Equal(BackPictureAlignments.mdpAlStretch, md.BackPictureAlignment)
+        ' Each of the nine grid buttons places one copy of the back picture in its row and column.
+        md.BackPicture = New Bitmap(8, 8) : Graphics.FromImage(md.BackPicture).Clear(Color.Magenta)
+        md.Current = ObjHandle.All : md.ObjVisible = False
+        Invoke(Ctl(Of ScrollBar)(f, "sbZoom"), "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 50))
+        Dim grid = {"rbAlignTL", "rbAlignTC", "rbAlignTR", "rbAlignCL", "rbAlignCC", "rbAlignCR", "rvAlignBL", "rvAlignBC", "rvAlignBR"}
+        Dim at = grid.Select(Function(n)
+                                 Ctl(Of RadioButton)(f, n).Checked = True
+                                 Dim b As New Bitmap(md.Width, md.Height), pts As New List(Of Point)
+                                 md.DrawToBitmap(b, New Rectangle(0, 0, b.Width, b.Height))
+                                 For x = 0 To b.Width - 1 : For y = 0 To b.Height - 1
+                                         If b.GetPixel(x, y).ToArgb() = Color.Magenta.ToArgb() Then pts.Add(New Point(x, y))
+                                     Next : Next
+                                 Assert.True(pts.Count > 0 AndAlso pts.Count <= 64, n & " " & pts.Count)
+                                 Return pts.Min(Function(p) p.X) & "," & pts.Min(Function(p) p.Y)
+                             End Function).ToArray()
+        For i = 0 To 8
+            For j = 0 To 8
+                Assert.Equal(i Mod 3 = j Mod 3, at(i).Split(","c)(0) = at(j).Split(","c)(0))
+                Assert.Equal(i \ 3 = j \ 3, at(i).Split(","c)(1) = at(j).Split(","c)(1))
+            Next
+        Next
         Dim cbPicture = Ctl(Of CheckBox)(f, "cbPicture"), cbFull = Ctl(Of CheckBox)(f, "cbFull")
         cbPicture.Checked = Not cbPicture.Checked
         Assert.Equal(cbPicture.Checked, (md.PictureOptions And PictureFlags.mdpPoCenter) <> 0)

@@ -116,7 +116,7 @@ Public Class Form1
 
     Private Sub rbAlignTC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAlignTC.CheckedChanged
         If sender.Checked Then
-            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlTileHor
+            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlTopCenter
         End If
     End Sub
 
@@ -128,7 +128,7 @@ Public Class Form1
 
     Private Sub rbAlignCL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAlignCL.CheckedChanged
         If sender.Checked Then
-            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlTileHor
+            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlMiddleLeft
         End If
     End Sub
 
@@ -146,13 +146,13 @@ Public Class Form1
 
     Private Sub rvAlignBL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rvAlignBL.CheckedChanged
         If sender.Checked Then
-            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlTopRight
+            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlBottomLeft
         End If
     End Sub
 
     Private Sub rvAlignBC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rvAlignBC.CheckedChanged
         If sender.Checked Then
-            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlTopRight
+            MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlBottomCenter
         End If
     End Sub
 

@@ -124,8 +124,11 @@ Public Enum BackPictureAlignments
     mdpAlMiddleRight = 3
     mdpAlBottomRight = 4
     mdpAlStretch = 5
-    mdpAlTileHor = 6
     mdpAlTileRight = 7
+    mdpAlTopCenter = 8
+    mdpAlMiddleLeft = 9
+    mdpAlBottomLeft = 10
+    mdpAlBottomCenter = 11
 End Enum
 
 Public Enum GradientStyle

@@ -45,14 +45,10 @@ Partial Public Class MetaDraw
         Select Case mAlign
             Case BackPictureAlignments.mdpAlStretch
                 g.DrawImage(img, a)
-            Case BackPictureAlignments.mdpAlTileHor, BackPictureAlignments.mdpAlTileRight
+            Case BackPictureAlignments.mdpAlTileRight
                 Using b As New TextureBrush(img)
                     b.TranslateTransform(a.X, a.Y)
-                    If mAlign = BackPictureAlignments.mdpAlTileHor Then
-                        g.FillRectangle(b, a.X, a.Y, a.Width, Math.Min(h, a.Height))
-                    Else
-                        g.FillRectangle(b, a)
-                    End If
+                    g.FillRectangle(b, a)
                 End Using
             Case Else
                 Dim x As Single = a.X, y As Single = a.Y
@@ -61,6 +57,10 @@ Partial Public Class MetaDraw
                     Case BackPictureAlignments.mdpAlMiddleCenter : x = a.X + (a.Width - w) / 2 : y = a.Y + (a.Height - h) / 2
                     Case BackPictureAlignments.mdpAlMiddleRight : x = a.Right - w : y = a.Y + (a.Height - h) / 2
                     Case BackPictureAlignments.mdpAlBottomRight : x = a.Right - w : y = a.Bottom - h
+                    Case BackPictureAlignments.mdpAlTopCenter : x = a.X + (a.Width - w) / 2
+                    Case BackPictureAlignments.mdpAlMiddleLeft : y = a.Y + (a.Height - h) / 2
+                    Case BackPictureAlignments.mdpAlBottomLeft : y = a.Bottom - h
+                    Case BackPictureAlignments.mdpAlBottomCenter : x = a.X + (a.Width - w) / 2 : y = a.Bottom - h
                 End Select
                 g.DrawImage(img, x, y, w, h)
         End Select
