@@ -109,5 +109,8 @@ Public Class ADOBase002
         Assert.True(came())
         f = Open("ADO_Base.ADO_Form") : md = MDOf(f, "MetaDraw")
         Assert.Equal(0, md.ObjCount(ObjHandle.All))
+        Dim saved As New IO.MemoryStream
+        md.SavePicture(saved)
+        Assert.Equal(saved.ToArray(), CType(CType(Rows(f).Current, Data.DataRowView)("PictureData"), Byte()))
     End Sub
 End Class

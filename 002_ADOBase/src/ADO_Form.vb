@@ -171,7 +171,7 @@ Public Class ADO_Form
                 Dim m = New MemoryStream
                 MetaDraw.SavePicture(m)
                 BindingSource.Current.Item(m_iDataColumn) = _
-                    CType(m.GetBuffer, Byte())
+                    CType(m.ToArray, Byte())
 
                 ' Commit the change
                 BindingSource.EndEdit()
