@@ -64,6 +64,16 @@ Public Class ClipBoard005
     End Sub
 
     <Fact>
+    Public Sub Load_ShowsTheChosenFile()
+        Dim src = Open("ClipBoard.ClipBoard"), md = MDOf(src, "MDraw1")
+        Dim wmf = IO.Path.Combine(Root(), "006_Create", "src", "Image.WMF"), size = md.OrigWidth & "x" & md.OrigHeight
+        Dim came = Answer("", ChooseFile(wmf))
+        Click(src, "cmdLoad")
+        Assert.True(came())
+        Assert.NotEqual(size, md.OrigWidth & "x" & md.OrigHeight)
+    End Sub
+
+    <Fact>
     Public Sub CopyOnlySelected_AndAutoFitOnBothForms()
         Dim src = Open("ClipBoard.ClipBoard"), md = MDOf(src, "MDraw1"), dst = Dest(), md2 = MDOf(dst, "MDraw1")
         md.Current = ObjHandle.All : md.ObjSelected = False

@@ -19,7 +19,7 @@ Public Class ClipBoard
     End Sub
 
     Private Sub cmdLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoad.Click
-        MDraw1.SavePicture("C:\tmp\test.mdp", BTIS.MetaDraw.PictureSource.PictureSource_This, BTIS.MetaDraw.PictureType.PictureType_MDPalette)
+        MDraw1.SavePicture(IO.Path.Combine(Application.LocalUserAppDataPath, "test.mdp"), BTIS.MetaDraw.PictureSource.PictureSource_This, BTIS.MetaDraw.PictureType.PictureType_MDPalette)
         OpenFileDialog1.ShowReadOnly = False
         OpenFileDialog1.CheckFileExists = True
         OpenFileDialog1.CheckPathExists = True
