@@ -61,9 +61,11 @@ Public Class Links013
                 md.ObjMove(ObjMove.MoveNext)
             Loop
             Dim colour = md.LineColor.ToArgb()
+            md.FillColor = Color.Gold
             ClickAt(md, New Point(3, 3))
             ClickAt(md, ClientOf(md, l.Left + l.Width \ 2, l.Top + l.Height \ 2))
             Assert.Equal(colour, md.LineColor.ToArgb())
+            Assert.Equal(Color.Gold.ToArgb(), md.FillColor.ToArgb())
             Assert.Equal(colour, Color.FromName(CStr(cbColor.SelectedItem)).ToArgb())
         Next
     End Sub

@@ -37,9 +37,10 @@ Public Class frmLinkDemo
         ' The combos are only enabled when something is selected and the current object is a link.
         If (MDraw.ObjCount(mdAll) > 0) AndAlso (MDraw.ObjType = mdLink) Then
             ' Index 0 is kept when the line color matches no known color. If several entries
-            ' match, the last one wins. The color is read first, since each index change
-            ' recolors the link.
+            ' match, the last one wins. The handler is detached meanwhile, so showing the color
+            ' does not recolor the link.
             clrLine = MDraw.LineColor
+            RemoveHandler cbColor.SelectedIndexChanged, AddressOf cbColor_SelectedIndexChanged
             cbColor.SelectedIndex = 0
             For j = 0 To m_arrColorValues.Length - 1
                 If (clrLine.ToArgb() = _
@@ -47,6 +48,7 @@ Public Class frmLinkDemo
                     cbColor.SelectedIndex = j
                 End If
             Next j
+            AddHandler cbColor.SelectedIndexChanged, AddressOf cbColor_SelectedIndexChanged
 
             ' This relies on cbStyle listing its items in LinkStyle order 0 to 7, so the list
             ' index equals the enum value.
