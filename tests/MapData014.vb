@@ -66,6 +66,9 @@ Public Class MapData014
         chk.Checked = True
         Assert.Equal(atStart, shades())
         Assert.True(atStart.Distinct().Count() >= 3, String.Join(",", atStart))
+        Dim dense = {FillStyle.fsStcTransparent, FillStyle.fsStcVerticalLine, FillStyle.fsStcDiagonalCross, FillStyle.fsStc25Percent, FillStyle.fsStc50Percent, FillStyle.fsStc75Percent, FillStyle.FSSolid}
+        Dim ranks = Each_(md, Function(m) If(m.ObjTags("StateName") <> "", Tuple.Create(CSng(m.ObjTags("Population")), Array.IndexOf(dense, m.FillStyle)), Nothing)).Where(Function(t) t IsNot Nothing).OrderBy(Function(t) t.Item1).Select(Function(t) t.Item2).ToArray()
+        Assert.Equal(ranks.OrderBy(Function(r) r), ranks)
         chk.Checked = False
         Assert.All(Each_(md, Function(m) If(m.ObjTags("StateName") <> "", m.FillStyle, FillStyle.fsStcTransparent)), Sub(s) Assert.Equal(FillStyle.fsStcTransparent, s))
     End Sub

@@ -107,7 +107,7 @@ Public Class frmMapData
         If lPop > 0 Then
             Select Case lPop
                 Case Is >= 10000
-                    MetaDraw1.FillStyle = FillStyle.fsStc25Percent
+                    MetaDraw1.FillStyle = FillStyle.FSSolid
                 Case Is >= 1000
                     MetaDraw1.FillStyle = FillStyle.fsStc75Percent
                 Case Is >= 100
