@@ -76,12 +76,20 @@ Public Class Viewer019
         md.Current = ObjHandle.All : md.ObjSelected = False
         md.ObjMove(ObjMove.MoveFirst) : md.ObjSelected = True
         Ctl(Of ColorDialog)(f, "ColorDialog1").Color = Color.Red
-        Dim came = Answer("", Sub(m) m.DialogResult = DialogResult.Cancel)
+        Dim came = Answer("", Sub(m) m.DialogResult = DialogResult.OK)
         Click(f, "btnColor")
         Assert.True(came())
         Dim lines = Each_(md, Function(m) m.LineColor.ToArgb())
         Assert.Equal(Color.Red.ToArgb(), lines.First())
         Assert.Equal(Color.Red.ToArgb(), lines.Last())
         Assert.Equal(Color.FromArgb(255, 0, 255, 255), Ctl(Of Button)(f, "btnColor").ForeColor)
+        md.Current = ObjHandle.All : md.ObjSelected = False
+        md.ObjMove(ObjMove.MoveFirst) : md.ObjMove(ObjMove.MoveNext) : md.ObjSelected = True
+        md.LineColor = Color.Green
+        lines = Each_(md, Function(m) m.LineColor.ToArgb())
+        came = Answer("", Sub(m) m.DialogResult = DialogResult.Cancel)
+        Click(f, "btnColor")
+        Assert.True(came())
+        Assert.Equal(lines, Each_(md, Function(m) m.LineColor.ToArgb()))
     End Sub
 End Class

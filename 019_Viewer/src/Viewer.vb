@@ -83,7 +83,7 @@ Public Class Viewer
     End Sub
 
     Private Sub btnColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         btnColor.BackColor = ColorDialog1.Color
         ' Inverts the RGB of the chosen colour and forces full alpha so the button text stays
         ' readable. Example: red FFFF0000 gives cyan FF00FFFF.
