@@ -42,5 +42,18 @@ Public Class Create006
         Click(f, "btnBounds")
         md.ObjMove(ObjMove.MoveFirst)
         Assert.NotEqual(first, md.ObjGetBounds(0))
+        ' Random edges closer than the minimum span and away from the top left still give a box
+        ' of that span.
+        Dim w = md.PicWidth, h = md.PicHeight
+        Dim seed = Enumerable.Range(1, 100000).First(Function(n)
+                                                         Rnd(-1) : Randomize(n)
+                                                         Dim v = {Int(Rnd() * w), Int(Rnd() * w), Int(Rnd() * h), Int(Rnd() * h)}
+                                                         Return Math.Abs(v(1) - v(0)) < w / 15 AndAlso Math.Min(v(0), v(1)) > w / 8 AndAlso Math.Abs(v(3) - v(2)) < h / 15 AndAlso Math.Min(v(2), v(3)) > h / 8
+                                                     End Function)
+        Rnd(-1) : Randomize(seed)
+        Click(f, "btnBounds")
+        md.ObjMove(ObjMove.MoveFirst)
+        Dim small = md.ObjGetBounds(0)
+        Assert.True(small.Width >= w / 15 - 1 AndAlso small.Height >= h / 15 - 1, small.ToString())
     End Sub
 End Class

@@ -291,14 +291,14 @@ Partial Public Class Form1
         ' The minimum span is PicWidth / 15, which is 26 when PicWidth is 390.
         If rRight - rLeft < MetaDraw1.PicWidth / 15 Then
             If rLeft > MetaDraw1.PicWidth / 8 Then
-                rRight = rLeft - MetaDraw1.PicWidth / 15
+                rLeft = rRight - MetaDraw1.PicWidth / 15
             Else
                 rRight = rLeft + MetaDraw1.PicWidth / 15
             End If
         End If
         If rBottom - rTop < MetaDraw1.PicHeight / 15 Then
             If rTop > MetaDraw1.PicHeight / 8 Then
-                rBottom = rTop - MetaDraw1.PicHeight / 15
+                rTop = rBottom - MetaDraw1.PicHeight / 15
             Else
                 rBottom = rTop + MetaDraw1.PicHeight / 15
             End If
