@@ -31,12 +31,12 @@ Public Class Background004
                                          If b.GetPixel(x, y).ToArgb() = Color.Magenta.ToArgb() Then pts.Add(New Point(x, y))
                                      Next : Next
                                  Assert.True(pts.Count > 0 AndAlso pts.Count <= 64, n & " " & pts.Count)
-                                 Return pts.Min(Function(p) p.X) & "," & pts.Min(Function(p) p.Y)
+                                 Return New Point(pts.Min(Function(p) p.X), pts.Min(Function(p) p.Y))
                              End Function).ToArray()
         For i = 0 To 8
             For j = 0 To 8
-                Assert.Equal(i Mod 3 = j Mod 3, at(i).Split(","c)(0) = at(j).Split(","c)(0))
-                Assert.Equal(i \ 3 = j \ 3, at(i).Split(","c)(1) = at(j).Split(","c)(1))
+                Assert.Equal(i Mod 3 = j Mod 3, at(i).X = at(j).X)
+                Assert.Equal(i \ 3 = j \ 3, at(i).Y = at(j).Y)
             Next
         Next
         Dim cbPicture = Ctl(Of CheckBox)(f, "cbPicture"), cbFull = Ctl(Of CheckBox)(f, "cbFull")
