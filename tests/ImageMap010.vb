@@ -78,7 +78,7 @@ Public Class ImageMap010
         Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")).WaitForExit()
         Dim path = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
-        Dim htm = IO.Path.Combine(Application.StartupPath, "ImageMap.htm"), jpg = IO.Path.Combine(Application.StartupPath, "ImageMap.JPG")
+        Dim htm = IO.Path.Combine(Application.StartupPath, "ImageMap.htm"), png = IO.Path.Combine(Application.StartupPath, "ImageMap.PNG")
         Try
             Click(f, "cmdSave")
             Dim t = Environment.TickCount
@@ -91,7 +91,7 @@ Public Class ImageMap010
             Assert.Contains("usemap=""#ImageMap""", html)
             Assert.Equal(3, Text.RegularExpressions.Regex.Matches(html, "<area\b").Count)
             Assert.Contains("href=""http://c.example/""", html)
-            Using img = Image.FromFile(jpg)
+            Using img = Image.FromFile(png)
                 Assert.True(img.Width > 0)
             End Using
             Click(f, "cmdClear")
@@ -101,7 +101,7 @@ Public Class ImageMap010
             Assert.Contains("http://p.example/", String.Join(" ", Areas(md)))
         Finally
             Environment.SetEnvironmentVariable("PATH", path)
-            IO.File.Delete(htm) : IO.File.Delete(jpg)
+            IO.File.Delete(htm) : IO.File.Delete(png)
         End Try
         Click(f, "_cmdQuit_0")
         Assert.False(f.Visible)

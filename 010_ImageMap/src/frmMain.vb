@@ -168,7 +168,7 @@ Public Class frmMain
             ' The file name must match the src written into the HTML below; on Windows the case of
             ' the name does not matter. Every save overwrites the same two files in the startup
             ' folder.
-            .SavePicture(System.Windows.Forms.Application.StartupPath & "\ImageMap.JPG", , PictureType.MDpngFile)
+            .SavePicture(System.Windows.Forms.Application.StartupPath & "\ImageMap.PNG", , PictureType.MDpngFile)
             'Save HTML file with the imagemap
             FNum = FreeFile()
             ' OpenMode.Output replaces any existing file.
@@ -177,7 +177,7 @@ Public Class frmMain
             Print(FNum, .CreateImageMap(MapName))
             ' The "#" reference must name the same map that CreateImageMap was given above, or the
             ' browser will find no map for the picture.
-            Print(FNum, vbNewLine & "<IMG src=""ImageMap.JPG"" ismap usemap=""#" & MapName & """>" & vbNewLine & vbNewLine & "</BODY></HTML>" & vbNewLine)
+            Print(FNum, vbNewLine & "<IMG src=""ImageMap.PNG"" ismap usemap=""#" & MapName & """>" & vbNewLine & vbNewLine & "</BODY></HTML>" & vbNewLine)
             FileClose(FNum)
             Me.UseWaitCursor = False
             'Open ImageMap with your browser
