@@ -128,8 +128,8 @@ Public Class frmLinkDemo
 
     Private Sub btnLnkColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLnkColor.Click
         SelectOnlyLinks()
-        MDraw.LineColor = Color.FromKnownColor(CType(Rnd() * m_arrColorValues.Length - 1, KnownColor))
-        MDraw.FillColor = Color.FromKnownColor(CType(Rnd() * m_arrColorValues.Length - 1, KnownColor))
+        MDraw.LineColor = Color.FromKnownColor(CType(m_arrColorValues(Int(Rnd() * m_arrColorValues.Length)), KnownColor))
+        MDraw.FillColor = Color.FromKnownColor(CType(m_arrColorValues(Int(Rnd() * m_arrColorValues.Length)), KnownColor))
         MDraw.LineWidth = Rnd() * 3!
         ' The random line style is 0 to 4 and the fill style on the next line is 0 to 7.
         MDraw.LineStyle = CType(Int(Rnd() * 5!), LineStyle)
