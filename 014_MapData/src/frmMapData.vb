@@ -43,6 +43,7 @@ Public Class frmMapData
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim File As System.IO.Stream = Me.GetType.Module.Assembly.GetManifestResourceStream("MapData.USAMAP.MDP")
         MetaDraw1.LoadPicture(File, PictureSource.psFile)
+        File.Close()
 
         ' Cleared only after the picture is loaded; until then the label, checkbox and timer
         ' handlers do nothing.
@@ -169,7 +170,7 @@ Public Class frmMapData
         If Not bIsInitializing Then
             ' Hovering moves Current to other objects, so the tag is written back only while the
             ' selected state is current.
-            If lCurrState = MetaDraw1.Current Then
+            If lCurrState = MetaDraw1.Current And lCurrState > 10 Then
                 MetaDraw1.ObjTags("Population") = lblPopulation.Text
                 UpdateState()
             End If
