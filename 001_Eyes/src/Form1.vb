@@ -19,9 +19,11 @@ Public Class Form1
         'of the project
         Stream = Me.GetType.Module.Assembly.GetManifestResourceStream("Eyes.eye1.mdp")
         MetaDraw1.LoadPicture(Stream, CType(0, PictureSource))
+        Stream.Close()
         ' Next load the second image from an embedded resource
         Stream = Me.GetType.Module.Assembly.GetManifestResourceStream("Eyes.eye2.mdp")
         MetaDraw1.LoadPicture(Stream, CType(1, PictureSource))
+        Stream.Close()
 
         'First enable the HotSpot logic
         MetaDraw1.HotSpots = True

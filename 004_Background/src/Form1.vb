@@ -221,6 +221,7 @@ Public Class Form1
             MDraw.LoadPicture(ofd.FileName, PictureSource.mdpSrcFile)
             MDraw.Tag = ofd.FileName
         End If
+        ofd.Dispose()
 
     End Sub
 
@@ -244,6 +245,7 @@ Public Class Form1
         If ofd.ShowDialog = DialogResult.OK Then
             MDraw.LoadPicture(ofd.FileName, PictureSource.mdpSrcBackPicture)
         End If
+        ofd.Dispose()
 
     End Sub
 
