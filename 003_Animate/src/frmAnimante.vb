@@ -40,10 +40,12 @@ Partial Public Class frmAnimante
             Case 1
                 Dim strm As System.IO.Stream = Me.GetType.Module.Assembly.GetManifestResourceStream("Animate.bat.wmf")
                 MDraw.LoadPicture(strm)
+                strm.Close()
                 picType = 0
             Case 0
                 Dim strm2 As System.IO.Stream = Me.GetType.Module.Assembly.GetManifestResourceStream("Animate.hor.wmf")
                 MDraw.LoadPicture(strm2)
+                strm2.Close()
                 picType = 1
         End Select
         AdjustView(-1)

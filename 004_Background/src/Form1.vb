@@ -68,8 +68,10 @@ Public Class Form1
         ' namespace plus file name).
         s = Me.GetType.Module.Assembly.GetManifestResourceStream("Background.3DLRSIGN.WMF")
         MDraw.LoadPicture(s, BTIS.MetaDraw.PictureSource.mdpSrcFile)
+        s.Close()
         s = Me.GetType.Module.Assembly.GetManifestResourceStream("Background.BEANY.PNG")
         MDraw.LoadPicture(s, BTIS.MetaDraw.PictureSource.mdpSrcBackPicture)
+        s.Close()
         MDraw.PicXOfs = -1000
         MDraw.PicYOfs = -1000
         MDraw.ScrollKeyboard = True

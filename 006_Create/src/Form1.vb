@@ -76,6 +76,7 @@ Partial Public Class Form1
         ' file changes this string. A name that is not found returns Nothing.
         image = Me.GetType.Module.Assembly.GetManifestResourceStream("Create.Image.WMF")
         MetaDraw1.LoadPicture(image, 1)
+        image.Close()
     End Sub
 
     '************************************************************************

@@ -31,6 +31,7 @@ Public Class frmDragDrop
 			Me.MetaDraw1.LoadPicture(dlg.FileName)
 			Me.MetaDraw1.Tag = dlg.FileName
 		End If
+		dlg.Dispose()
 	End Sub
 
 	'Begins dragging of the button

@@ -238,6 +238,7 @@ namespace Printing
 			//Load the sample metafile from the assembly
 			System.IO.Stream InMF = GetType().Module.Assembly.GetManifestResourceStream("Printing.Image.WMF");
 			MDraw.LoadPicture(InMF, BTIS.MetaDraw.PictureSource.File);
+			InMF.Close();
                
 		}
 	}
