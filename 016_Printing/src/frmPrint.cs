@@ -163,6 +163,7 @@ namespace Printing
 				// is null and the brackets stay empty.
 				MDraw.Tag = OF.FileName;
 			}
+			OF.Dispose();
 		}
 
 		// ******************************************************************
