@@ -170,8 +170,7 @@ Public Class ADO_Form
                 ' Save the picture to memory
                 Dim m = New MemoryStream
                 MetaDraw.SavePicture(m)
-                BindingSource.Current.Item(m_iDataColumn) = _
-                    CType(m.ToArray, Byte())
+                BindingSource.Current.Item(m_iDataColumn) = m.ToArray
 
                 ' Commit the change
                 BindingSource.EndEdit()

@@ -43,9 +43,9 @@ Partial Public Class frmAnimante
                 strm.Close()
                 picType = 0
             Case 0
-                Dim strm2 As System.IO.Stream = Me.GetType.Module.Assembly.GetManifestResourceStream("Animate.hor.wmf")
-                MDraw.LoadPicture(strm2)
-                strm2.Close()
+                Dim strm As System.IO.Stream = Me.GetType.Module.Assembly.GetManifestResourceStream("Animate.hor.wmf")
+                MDraw.LoadPicture(strm)
+                strm.Close()
                 picType = 1
         End Select
         AdjustView(-1)
@@ -140,8 +140,8 @@ Partial Public Class frmAnimante
         If (strX <> cenX) Or (strY <> cenY) Then
             ' For example, cenX 150 and strX 50 give incX 0.5 per millisecond, so the whole trip
             ' takes 200 ms.
-            incX = CShort(cenX - strX) / MAX_COUNT
-            incY = CShort(cenY - strY) / MAX_COUNT
+            incX = (cenX - strX) / MAX_COUNT
+            incY = (cenY - strY) / MAX_COUNT
 
             TimerType = 1
 

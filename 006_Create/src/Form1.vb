@@ -139,7 +139,7 @@ Partial Public Class Form1
         ' Get the objecttype value from the combo box.
         ObjectType = cmbObjType.SelectedItem.ObjTypeIndex()
 
-        MetaDraw1.AddObject(ObjectType, CType(Rect, Rectangle))
+        MetaDraw1.AddObject(ObjectType, Rect)
         Select Case ObjectType
             'Add points to the poly's.
             Case 3
@@ -163,7 +163,7 @@ Partial Public Class Form1
             Case 8
                 Dim n As Integer
                 ' n runs from 2 to PicWidth / 5 + 1, so the division below never divides by zero.
-                n = CSng(Int(Rnd() * MetaDraw1.PicWidth / 5) + 2)
+                n = Int(Rnd() * MetaDraw1.PicWidth / 5) + 2
                 ReDim ptArray(n)
 
                 For i As Integer = 0 To n
@@ -178,7 +178,7 @@ Partial Public Class Form1
                 ReDim ptArray(50)
                 ' n stays between 2 and 49, so filling indices 0 to n stays inside the 51-element
                 ' array.
-                n = CSng(Int(Rnd() * 48) + 2)
+                n = Int(Rnd() * 48) + 2
 
                 For i As Integer = 0 To n
                     ptArray(i).X = CInt(Int(Rnd() * MetaDraw1.PicWidth))
@@ -274,10 +274,10 @@ Partial Public Class Form1
         Else
             MetaDraw1.ObjMove(15)
         End If
-        rLeft = CSng(Int(Rnd() * MetaDraw1.PicWidth))
-        rRight = CSng(Int(Rnd() * MetaDraw1.PicWidth))
-        rTop = CSng(Int(Rnd() * MetaDraw1.PicHeight))
-        rBottom = CSng(Int(Rnd() * MetaDraw1.PicHeight))
+        rLeft = Int(Rnd() * MetaDraw1.PicWidth)
+        rRight = Int(Rnd() * MetaDraw1.PicWidth)
+        rTop = Int(Rnd() * MetaDraw1.PicHeight)
+        rBottom = Int(Rnd() * MetaDraw1.PicHeight)
         ' Swapping keeps rLeft <= rRight and rTop <= rBottom before the spans are checked.
         If rRight < rLeft Then
             Temp = rLeft

@@ -18,12 +18,12 @@ Public Class DropFile
         Dim S As String
         Dim MoveP As Point
 
-        For Each Format In FORMATS
+        For Each Format In Formats
             Select Case Format
                 Case "FileDrop"
                     With MDraw
                         For Each S In CType(e.Data.GetData("FileDrop"), System.Collections.IEnumerable)
-                            .LoadPicture((S), BTIS.MetaDraw.PictureSource.psFile)
+                            .LoadPicture(S, BTIS.MetaDraw.PictureSource.psFile)
                             ' e.X and e.Y are screen coordinates, so they are mapped to client and
                             ' then to logical units before comparing with object bounds.
                             MoveP = .ClientToLogic(MDraw.PointToClient(New Point(e.X, e.Y)))

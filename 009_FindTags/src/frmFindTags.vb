@@ -118,12 +118,12 @@ Public Class frmFindTags
         '
         flags = &H4000%
         ' CheckState converts to False only when Unchecked; Indeterminate counts as checked here.
-        If ((chkFullString.CheckState)) Then
+        If chkFullString.CheckState Then
             ' The option bits add onto &H4000. With both boxes checked, flags is &H7000.
-            flags = (flags + &H1000%)
+            flags = flags + &H1000%
         End If
-        If ((chkMatchCase.CheckState)) Then
-            flags = (flags + &H2000%)
+        If chkMatchCase.CheckState Then
+            flags = flags + &H2000%
         End If
         tagname = txtTagName.Text
         tagval = txtTagVal.Text

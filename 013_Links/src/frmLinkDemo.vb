@@ -12,7 +12,7 @@ Public Class frmLinkDemo
 
     Public Sub New()
         InitializeComponent()
-        AddHandler bntLnkStyle.Click, AddressOf bntLnkStyle_Click
+        AddHandler btnLnkStyle.Click, AddressOf btnLnkStyle_Click
     End Sub
 
     Private Sub frmLinkDemo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -117,7 +117,7 @@ Public Class frmLinkDemo
             Case 0
                 btnLnkColor_Click(sender, e)
             Case 1
-                bntLnkStyle_Click(sender, e)
+                btnLnkStyle_Click(sender, e)
             Case 2
                 btnMove_Click(sender, e)
             Case 3
@@ -206,12 +206,12 @@ MoveCurrentObject:
         MDraw.Current = mdAll
         ' cbWidth is not a drop-down list, so its Text is read and converted rather than its
         ' index.
-        MDraw.LinkWidth(mdStart) = CInt(CStr(cbWidth.Text))
+        MDraw.LinkWidth(mdStart) = CInt(cbWidth.Text)
     End Sub
 
     Private Sub cbHeight_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbHeight.SelectedIndexChanged
         MDraw.Current = mdAll
-        MDraw.LinkLength(mdStart) = CInt(CStr(cbHeight.Text))
+        MDraw.LinkLength(mdStart) = CInt(cbHeight.Text)
     End Sub
 
     Private Sub btnAnim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnim.Click

@@ -72,7 +72,7 @@ Public Class frmMapData
     ' If we moused down on a state and then moused up (without dragging), then change to that state but don't disturb the object we selected
     Private Sub MetaDraw1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MetaDraw1.MouseUp
         ChangeCurrState(lLastObject)
-        Timer1.Enabled = CBool(lCurrState > 10)
+        Timer1.Enabled = lCurrState > 10
     End Sub
 
     ' If the user has selected another state in the picture using he mouse, the hotspots will be activated.

@@ -116,7 +116,7 @@ Public Class frmDragDrop
 			.ObjShadow = BTIS.MetaDraw.ObjShadow.sdShadowRight
 			' Shifts the rectangle by half its size so the button is centered on the drop point. A
 			' 168 by 32 button moves by -84, -16.
-			rect.Offset((0 - rect.Width) / 2, (0 - rect.Height) / 2)
+			rect.Offset(-rect.Width / 2, -rect.Height / 2)
 			.ObjSetBounds(rect, BTIS.MetaDraw.CoordType.sdDevice)
 
 		End With

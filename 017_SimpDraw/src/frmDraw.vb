@@ -27,7 +27,7 @@ Public Class frmDraw
         For I = 0 To 8
             ' Each sample is 70 wide with a gap of 20, e.g. I = 7 spans x 730 to 800. The point
             ' lists below stay inside their sample's box.
-            MDraw.AddObject(CType(I + 1, ObjectTypes), CInt(CType(100 + I * 90, Short)), CInt(CType(100, Short)), CInt(CType(170 + I * 90, Short)), CInt(CType(400, Short)))
+            MDraw.AddObject(CType(I + 1, ObjectTypes), 100 + I * 90, 100, 170 + I * 90, 400)
             MDraw.ObjHotSpot = CType(15, ObjHotSpot)
             ' Worked example: red is bit 0 of I, green is bit 1 and blue is I \ 8. So I = 3 gives
             ' yellow (255, 255, 0) and only I = 8 gets blue.
@@ -78,7 +78,7 @@ Public Class frmDraw
                 ' The last point repeats the first one.
                 Pt(5).X = 855
                 Pt(5).Y = 100
-                MDraw.ObjSetParams(CInt(0), CInt(6), Pt, CType(0, SetParamsFlags))
+                MDraw.ObjSetParams(0, 6, Pt, CType(0, SetParamsFlags))
 
             End Select
 
@@ -103,7 +103,7 @@ Public Class frmDraw
 
         MDraw.FillColor = FillClr
         ' Each colour component falls between 0 and 255.
-        MDraw.LineColor = Color.FromArgb(0, CInt(CType(Rnd() * 255, Short)), CInt(CType(Rnd() * 255, Short)), CInt(CType(Rnd() * 255, Short)))
+        MDraw.LineColor = Color.FromArgb(0, CInt(Rnd() * 255), CInt(Rnd() * 255), CInt(Rnd() * 255))
         ' The width may come out as zero.
         MDraw.LineWidth = Rnd() * 8
         MDraw.ObjMove(CType(14, ObjMove))

@@ -87,7 +87,7 @@ Public Class Viewer
         btnColor.BackColor = ColorDialog1.Color
         ' Inverts the RGB of the chosen colour and forces full alpha so the button text stays
         ' readable. Example: red FFFF0000 gives cyan FF00FFFF.
-        btnColor.ForeColor = Color.FromArgb(NOT(ColorDialog1.Color.ToArgb) AND &HFFFFFF Or &HFF000000)
+        btnColor.ForeColor = Color.FromArgb(Not ColorDialog1.Color.ToArgb And &HFFFFFF Or &HFF000000)
         ' OH_BLIPS is selected only when it holds objects. OH_HIGHEST is then always recoloured
         ' and stays current.
         If MetaDraw.ObjCount(BTIS.MetaDraw.ObjHandle.OH_BLIPS) > 0 Then
