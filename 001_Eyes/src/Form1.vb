@@ -146,16 +146,16 @@ Public Class Form1
             Case HotSpot.Enter
                 MetaDraw1.ObjMove(ObjMove.Bottom)
                 MetaDraw1.ObjVisible = True
-                MetaDraw1.ObjMove(CType(1, ObjMove))
+                MetaDraw1.ObjMove(ObjMove.NextObj)
                 MetaDraw1.ObjVisible = False
-                MetaDraw1.ObjMove(CType(1, ObjMove))
+                MetaDraw1.ObjMove(ObjMove.NextObj)
 
             Case HotSpot.Exit
                 MetaDraw1.ObjMove(ObjMove.Bottom)
                 MetaDraw1.ObjVisible = False
-                MetaDraw1.ObjMove(CType(1, ObjMove))
+                MetaDraw1.ObjMove(ObjMove.NextObj)
                 MetaDraw1.ObjVisible = True
-                MetaDraw1.ObjMove(CType(1, ObjMove))
+                MetaDraw1.ObjMove(ObjMove.NextObj)
         End Select
     End Sub
 End Class
