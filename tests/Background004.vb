@@ -16,13 +16,13 @@ Public Class Background004
         Dim f = Open("Background.Form1"), md = MDOf(f)
         Ctl(Of RadioButton)(f, "rbGradTop").Checked = True
         Assert.Equal(GradientStyle.GradientTopBottom, md.GradientStyle)
-        Ctl(Of RadioButton)(f, "rvAlignS").Checked = True
+        Ctl(Of RadioButton)(f, "rbAlignS").Checked = True
         Assert.Equal(BackPictureAlignments.mdpAlStretch, md.BackPictureAlignment)
         ' Each of the nine grid buttons places one copy of the back picture in its row and column.
         md.BackPicture = New Bitmap(8, 8) : Graphics.FromImage(md.BackPicture).Clear(Color.Magenta)
         md.Current = ObjHandle.All : md.ObjVisible = False
         Invoke(Ctl(Of ScrollBar)(f, "sbZoom"), "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 50))
-        Dim grid = {"rbAlignTL", "rbAlignTC", "rbAlignTR", "rbAlignCL", "rbAlignCC", "rbAlignCR", "rvAlignBL", "rvAlignBC", "rvAlignBR"}
+        Dim grid = {"rbAlignTL", "rbAlignTC", "rbAlignTR", "rbAlignCL", "rbAlignCC", "rbAlignCR", "rbAlignBL", "rbAlignBC", "rbAlignBR"}
         Dim at = grid.Select(Function(n)
                                  Ctl(Of RadioButton)(f, n).Checked = True
                                  Dim b As New Bitmap(md.Width, md.Height), pts As New List(Of Point)

@@ -73,7 +73,7 @@ Public Class Links013
     <Fact>
     Public Sub ChangeColorsStyleWidthAndMove_ChangeTheSelectedLinks()
         Dim f = Open("Links.frmLinkDemo"), md = MDOf(f)
-        For Each b In {"btnLnkColor", "bntLnkStyle", "btnWidth"}
+        For Each b In {"btnLnkColor", "btnLnkStyle", "btnWidth"}
             Dim before = LinkState(md)
             For i = 1 To 5
                 Click(f, b)

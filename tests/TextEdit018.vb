@@ -33,7 +33,7 @@ Public Class TextEdit018
         md.ObjMove(ObjMove.MDLast)
         Assert.Matches("^Text: \d+,\d+$", md.Text)
         Assert.InRange(md.FontSize, 8, 32)
-        Click(f, "cndClear")
+        Click(f, "cmdClear")
         Assert.Equal(0, md.ObjCount(ObjHandle.All))
     End Sub
 

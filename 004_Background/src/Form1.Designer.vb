@@ -37,11 +37,11 @@ Partial Class Form1
     Friend WithEvents rbAlignCL As System.Windows.Forms.RadioButton
     Friend WithEvents rbAlignCC As System.Windows.Forms.RadioButton
     Friend WithEvents rbAlignCR As System.Windows.Forms.RadioButton
-    Friend WithEvents rvAlignBR As System.Windows.Forms.RadioButton
-    Friend WithEvents rvAlignBC As System.Windows.Forms.RadioButton
-    Friend WithEvents rvAlignBL As System.Windows.Forms.RadioButton
-    Friend WithEvents rvAlignS As System.Windows.Forms.RadioButton
-    Friend WithEvents rvAlignT As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlignBR As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlignBC As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlignBL As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlignS As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAlignT As System.Windows.Forms.RadioButton
     Friend WithEvents cbPicture As System.Windows.Forms.CheckBox
     Friend WithEvents cbFull As System.Windows.Forms.CheckBox
     Friend WithEvents gbZoom As System.Windows.Forms.GroupBox
@@ -64,11 +64,11 @@ Partial Class Form1
         Me.gbAlignment = New System.Windows.Forms.GroupBox
         Me.cbFull = New System.Windows.Forms.CheckBox
         Me.cbPicture = New System.Windows.Forms.CheckBox
-        Me.rvAlignT = New System.Windows.Forms.RadioButton
-        Me.rvAlignS = New System.Windows.Forms.RadioButton
-        Me.rvAlignBR = New System.Windows.Forms.RadioButton
-        Me.rvAlignBC = New System.Windows.Forms.RadioButton
-        Me.rvAlignBL = New System.Windows.Forms.RadioButton
+        Me.rbAlignT = New System.Windows.Forms.RadioButton
+        Me.rbAlignS = New System.Windows.Forms.RadioButton
+        Me.rbAlignBR = New System.Windows.Forms.RadioButton
+        Me.rbAlignBC = New System.Windows.Forms.RadioButton
+        Me.rbAlignBL = New System.Windows.Forms.RadioButton
         Me.rbAlignCR = New System.Windows.Forms.RadioButton
         Me.rbAlignCC = New System.Windows.Forms.RadioButton
         Me.rbAlignCL = New System.Windows.Forms.RadioButton
@@ -162,11 +162,11 @@ Partial Class Form1
         Me.gbAlignment.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.gbAlignment.Controls.Add(Me.cbFull)
         Me.gbAlignment.Controls.Add(Me.cbPicture)
-        Me.gbAlignment.Controls.Add(Me.rvAlignT)
-        Me.gbAlignment.Controls.Add(Me.rvAlignS)
-        Me.gbAlignment.Controls.Add(Me.rvAlignBR)
-        Me.gbAlignment.Controls.Add(Me.rvAlignBC)
-        Me.gbAlignment.Controls.Add(Me.rvAlignBL)
+        Me.gbAlignment.Controls.Add(Me.rbAlignT)
+        Me.gbAlignment.Controls.Add(Me.rbAlignS)
+        Me.gbAlignment.Controls.Add(Me.rbAlignBR)
+        Me.gbAlignment.Controls.Add(Me.rbAlignBC)
+        Me.gbAlignment.Controls.Add(Me.rbAlignBL)
         Me.gbAlignment.Controls.Add(Me.rbAlignCR)
         Me.gbAlignment.Controls.Add(Me.rbAlignCC)
         Me.gbAlignment.Controls.Add(Me.rbAlignCL)
@@ -205,44 +205,44 @@ Partial Class Form1
         Me.cbPicture.TabIndex = 17
         Me.cbPicture.Text = "Picture"
         '
-        'rvAlignT
+        'rbAlignT
         '
-        Me.rvAlignT.Checked = True
-        Me.rvAlignT.Location = New System.Drawing.Point(80, 80)
-        Me.rvAlignT.Name = "rvAlignT"
-        Me.rvAlignT.Size = New System.Drawing.Size(64, 16)
-        Me.rvAlignT.TabIndex = 16
-        Me.rvAlignT.TabStop = True
-        Me.rvAlignT.Text = "Tile"
+        Me.rbAlignT.Checked = True
+        Me.rbAlignT.Location = New System.Drawing.Point(80, 80)
+        Me.rbAlignT.Name = "rbAlignT"
+        Me.rbAlignT.Size = New System.Drawing.Size(64, 16)
+        Me.rbAlignT.TabIndex = 16
+        Me.rbAlignT.TabStop = True
+        Me.rbAlignT.Text = "Tile"
         '
-        'rvAlignS
+        'rbAlignS
         '
-        Me.rvAlignS.Location = New System.Drawing.Point(16, 80)
-        Me.rvAlignS.Name = "rvAlignS"
-        Me.rvAlignS.Size = New System.Drawing.Size(64, 16)
-        Me.rvAlignS.TabIndex = 15
-        Me.rvAlignS.Text = "Stretch"
+        Me.rbAlignS.Location = New System.Drawing.Point(16, 80)
+        Me.rbAlignS.Name = "rbAlignS"
+        Me.rbAlignS.Size = New System.Drawing.Size(64, 16)
+        Me.rbAlignS.TabIndex = 15
+        Me.rbAlignS.Text = "Stretch"
         '
-        'rvAlignBR
+        'rbAlignBR
         '
-        Me.rvAlignBR.Location = New System.Drawing.Point(80, 64)
-        Me.rvAlignBR.Name = "rvAlignBR"
-        Me.rvAlignBR.Size = New System.Drawing.Size(16, 16)
-        Me.rvAlignBR.TabIndex = 14
+        Me.rbAlignBR.Location = New System.Drawing.Point(80, 64)
+        Me.rbAlignBR.Name = "rbAlignBR"
+        Me.rbAlignBR.Size = New System.Drawing.Size(16, 16)
+        Me.rbAlignBR.TabIndex = 14
         '
-        'rvAlignBC
+        'rbAlignBC
         '
-        Me.rvAlignBC.Location = New System.Drawing.Point(48, 64)
-        Me.rvAlignBC.Name = "rvAlignBC"
-        Me.rvAlignBC.Size = New System.Drawing.Size(16, 16)
-        Me.rvAlignBC.TabIndex = 13
+        Me.rbAlignBC.Location = New System.Drawing.Point(48, 64)
+        Me.rbAlignBC.Name = "rbAlignBC"
+        Me.rbAlignBC.Size = New System.Drawing.Size(16, 16)
+        Me.rbAlignBC.TabIndex = 13
         '
-        'rvAlignBL
+        'rbAlignBL
         '
-        Me.rvAlignBL.Location = New System.Drawing.Point(16, 64)
-        Me.rvAlignBL.Name = "rvAlignBL"
-        Me.rvAlignBL.Size = New System.Drawing.Size(16, 16)
-        Me.rvAlignBL.TabIndex = 12
+        Me.rbAlignBL.Location = New System.Drawing.Point(16, 64)
+        Me.rbAlignBL.Name = "rbAlignBL"
+        Me.rbAlignBL.Size = New System.Drawing.Size(16, 16)
+        Me.rbAlignBL.TabIndex = 12
         '
         'rbAlignCR
         '

@@ -146,31 +146,31 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub rvAlignBL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rvAlignBL.CheckedChanged
+    Private Sub rbAlignBL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAlignBL.CheckedChanged
         If sender.Checked Then
             MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlBottomLeft
         End If
     End Sub
 
-    Private Sub rvAlignBC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rvAlignBC.CheckedChanged
+    Private Sub rbAlignBC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAlignBC.CheckedChanged
         If sender.Checked Then
             MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlBottomCenter
         End If
     End Sub
 
-    Private Sub rvAlignBR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rvAlignBR.CheckedChanged
+    Private Sub rbAlignBR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAlignBR.CheckedChanged
         If sender.Checked Then
             MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlBottomRight
         End If
     End Sub
 
-    Private Sub rvAlignS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rvAlignS.CheckedChanged
+    Private Sub rbAlignS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAlignS.CheckedChanged
         If sender.Checked Then
             MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlStretch
         End If
     End Sub
 
-    Private Sub rvAlignT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rvAlignT.CheckedChanged
+    Private Sub rbAlignT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAlignT.CheckedChanged
         If sender.Checked Then
             MDraw.BackPictureAlignment = BTIS.MetaDraw.BackPictureAlignments.mdpAlTileRight
         End If

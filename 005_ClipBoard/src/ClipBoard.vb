@@ -14,7 +14,7 @@ Public Class ClipBoard
         MDraw1.EditMode = BTIS.MetaDraw.EditMode.None + BTIS.MetaDraw.EditMode.DragResize
     End Sub
 
-    Private Sub cmdClear_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
+    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
         MDraw1.Clear()
     End Sub
 

@@ -31,7 +31,7 @@ Partial Class frmLinkDemo
         Me.cbStyle = New System.Windows.Forms.ComboBox()
         Me.cbColor = New System.Windows.Forms.ComboBox()
         Me.btnWidth = New System.Windows.Forms.Button()
-        Me.bntLnkStyle = New System.Windows.Forms.Button()
+        Me.btnLnkStyle = New System.Windows.Forms.Button()
         Me.btnLnkColor = New System.Windows.Forms.Button()
         Me.cbHeight = New System.Windows.Forms.ComboBox()
         Me.btnAnim = New System.Windows.Forms.Button()
@@ -71,7 +71,7 @@ Partial Class frmLinkDemo
         Me.Frame1.Controls.Add(Me.cbStyle)
         Me.Frame1.Controls.Add(Me.cbColor)
         Me.Frame1.Controls.Add(Me.btnWidth)
-        Me.Frame1.Controls.Add(Me.bntLnkStyle)
+        Me.Frame1.Controls.Add(Me.btnLnkStyle)
         Me.Frame1.Controls.Add(Me.btnLnkColor)
         Me.Frame1.Controls.Add(Me.cbHeight)
         Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
@@ -138,18 +138,18 @@ Partial Class frmLinkDemo
         Me.btnWidth.Text = "Change &Width"
         Me.btnWidth.UseVisualStyleBackColor = False
         '
-        'bntLnkStyle
+        'btnLnkStyle
         '
-        Me.bntLnkStyle.BackColor = System.Drawing.SystemColors.Control
-        Me.bntLnkStyle.Cursor = System.Windows.Forms.Cursors.Default
-        Me.bntLnkStyle.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.bntLnkStyle.Location = New System.Drawing.Point(8, 56)
-        Me.bntLnkStyle.Name = "bntLnkStyle"
-        Me.bntLnkStyle.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.bntLnkStyle.Size = New System.Drawing.Size(81, 25)
-        Me.bntLnkStyle.TabIndex = 8
-        Me.bntLnkStyle.Text = "Change &Style"
-        Me.bntLnkStyle.UseVisualStyleBackColor = False
+        Me.btnLnkStyle.BackColor = System.Drawing.SystemColors.Control
+        Me.btnLnkStyle.Cursor = System.Windows.Forms.Cursors.Default
+        Me.btnLnkStyle.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnLnkStyle.Location = New System.Drawing.Point(8, 56)
+        Me.btnLnkStyle.Name = "btnLnkStyle"
+        Me.btnLnkStyle.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnLnkStyle.Size = New System.Drawing.Size(81, 25)
+        Me.btnLnkStyle.TabIndex = 8
+        Me.btnLnkStyle.Text = "Change &Style"
+        Me.btnLnkStyle.UseVisualStyleBackColor = False
         '
         'btnLnkColor
         '
@@ -279,7 +279,7 @@ Partial Class frmLinkDemo
     Public WithEvents cbStyle As System.Windows.Forms.ComboBox
     Public WithEvents cbColor As System.Windows.Forms.ComboBox
     Public WithEvents btnWidth As System.Windows.Forms.Button
-    Public WithEvents bntLnkStyle As System.Windows.Forms.Button
+    Public WithEvents btnLnkStyle As System.Windows.Forms.Button
     Public WithEvents btnLnkColor As System.Windows.Forms.Button
     Public WithEvents cbHeight As System.Windows.Forms.ComboBox
     Public WithEvents btnAnim As System.Windows.Forms.Button

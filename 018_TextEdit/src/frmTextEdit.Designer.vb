@@ -33,7 +33,7 @@ Partial Class frmTextEdit
         Me._opVAlign_0 = New System.Windows.Forms.RadioButton
         Me._opVAlign_1 = New System.Windows.Forms.RadioButton
         Me._opVAlign_2 = New System.Windows.Forms.RadioButton
-        Me.cndClear = New System.Windows.Forms.Button
+        Me.cmdClear = New System.Windows.Forms.Button
         Me.cmdAdd = New System.Windows.Forms.Button
         Me.Frame2 = New System.Windows.Forms.GroupBox
         Me._opHAlign_2 = New System.Windows.Forms.RadioButton
@@ -185,19 +185,19 @@ Partial Class frmTextEdit
         Me._opVAlign_2.Text = "Bottom"
         Me._opVAlign_2.UseVisualStyleBackColor = False
         '
-        'cndClear
+        'cmdClear
         '
-        Me.cndClear.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cndClear.BackColor = System.Drawing.SystemColors.Control
-        Me.cndClear.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cndClear.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.cndClear.Location = New System.Drawing.Point(503, 228)
-        Me.cndClear.Name = "cndClear"
-        Me.cndClear.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.cndClear.Size = New System.Drawing.Size(65, 25)
-        Me.cndClear.TabIndex = 25
-        Me.cndClear.Text = "&Clear"
-        Me.cndClear.UseVisualStyleBackColor = False
+        Me.cmdClear.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdClear.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdClear.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdClear.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdClear.Location = New System.Drawing.Point(503, 228)
+        Me.cmdClear.Name = "cmdClear"
+        Me.cmdClear.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdClear.Size = New System.Drawing.Size(65, 25)
+        Me.cmdClear.TabIndex = 25
+        Me.cmdClear.Text = "&Clear"
+        Me.cmdClear.UseVisualStyleBackColor = False
         '
         'cmdAdd
         '
@@ -386,7 +386,7 @@ Partial Class frmTextEdit
         Me.Controls.Add(Me.cmdNew)
         Me.Controls.Add(Me.cmdEdit)
         Me.Controls.Add(Me.Frame3)
-        Me.Controls.Add(Me.cndClear)
+        Me.Controls.Add(Me.cmdClear)
         Me.Controls.Add(Me.cmdAdd)
         Me.Controls.Add(Me.Frame2)
         Me.Controls.Add(Me.Frame1)
@@ -411,7 +411,7 @@ Partial Class frmTextEdit
     Public WithEvents _opVAlign_0 As System.Windows.Forms.RadioButton
     Public WithEvents _opVAlign_1 As System.Windows.Forms.RadioButton
     Public WithEvents _opVAlign_2 As System.Windows.Forms.RadioButton
-    Public WithEvents cndClear As System.Windows.Forms.Button
+    Public WithEvents cmdClear As System.Windows.Forms.Button
     Public WithEvents cmdAdd As System.Windows.Forms.Button
     Public WithEvents Frame2 As System.Windows.Forms.GroupBox
     Public WithEvents _opHAlign_2 As System.Windows.Forms.RadioButton

@@ -73,7 +73,7 @@ Partial Public Class frmTextEdit
         y = 0 'center obj
         MDraw.MoveObjects(x, y, MoveFlags.Rotate Or MoveFlags.Size)
     End Sub
-    Private Sub cndClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cndClear.Click
+    Private Sub cmdClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClear.Click
         MDraw.Clear()
     End Sub
     Private Sub edtAngle_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles edtAngle.TextChanged
