@@ -98,9 +98,9 @@ Public Class frmMain
             ElseIf e.Type = ChangeType.CurrentChanged Then
                 'Deselect all drawings except fileprop & Backdrop
                 .ObjMove(ObjMove.MDFirst)
-                ' Handles above MDFileprop are taken to be drawings; walking backwards stops
+                ' Handles above MDFileProp are taken to be drawings; walking backwards stops
                 ' before the file properties and the background.
-                Do While .Current > ObjHandle.MDFileprop
+                Do While .Current > ObjHandle.MDFileProp
                     If .ObjVisible Then .ObjSelected = False
                     .ObjMove(ObjMove.MDPrevObj)
                 Loop
@@ -129,7 +129,7 @@ Public Class frmMain
                         'Make sure a text (not an object handle) has the focus
                         If .ObjType = ObjectTypes.BTISMPLineObj And .ObjOpened Then Exit Sub
                         'Delete the object handles
-                        .RemoveObject(ObjHandle.MDHopart)
+                        .RemoveObject(ObjHandle.MDSelected)
                     End If
             End Select
         End With
@@ -145,7 +145,7 @@ Public Class frmMain
 
     Private Sub MDraw_OnHotSpot(ByVal sender As Object, ByVal e As BTIS.MetaDraw.HotSpotEventArgs) Handles MDraw.OnHotSpot
         ' Hot spot events on the file properties or background handles are ignored.
-        If MDraw.Current > ObjHandle.MDFileprop Then
+        If MDraw.Current > ObjHandle.MDFileProp Then
             Select Case e.State
                 Case HotSpot.MDHotSpotEnter
                     'MDraw.objurl isn't automatically reseted when entering new HotArea in MDHotAreaMode

@@ -9,7 +9,6 @@ Public Enum ObjHandle
     MDCurrent = 1
     MDFileting = 1
     MDSelected = 2
-    MDHopart = 2
     OH_BLIPS = 2
     Top = 3
     OH_HIGHEST = 3
